@@ -1,0 +1,57 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents imgTree As System.Windows.Forms.ImageList
+    Friend WithEvents imgToolbar As System.Windows.Forms.ImageList
+    Friend WithEvents imgOther As System.Windows.Forms.ImageList
+    Friend WithEvents mnuMain As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuShowStatus As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuClearSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSearch As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsMain As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbSearch As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbChange As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsmGridOutput As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbGridOutput As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TabcApp As System.Windows.Forms.TabControl
+    Friend WithEvents tabpQuick As System.Windows.Forms.TabPage
+    Friend WithEvents tabpModel As System.Windows.Forms.TabPage
+    Friend WithEvents tabcBudgets As System.Windows.Forms.TabControl
+    Friend WithEvents tabpFilter As System.Windows.Forms.TabPage
+    Friend WithEvents GBQuick As System.Windows.Forms.GroupBox
+    Friend WithEvents qtbDetailDesc As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents rbAmtsReplaced As System.Windows.Forms.RadioButton
+    Friend WithEvents rbAmtsAdded As System.Windows.Forms.RadioButton
+    Friend WithEvents TeltanorLabel1 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents qcbMaxLines As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents gbAction As System.Windows.Forms.GroupBox
+    Friend WithEvents qcbCreateBudgetAction As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents qdtpActionDate As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker
+    Friend WithEvents qtbActionNumber As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents tabpEntry As System.Windows.Forms.TabPage
+    Friend WithEvents qcbExtAcct1 As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents TeltanorAccountClass1 As TELTANORSystem.GUI.Controls.TELTANORAccountClass
+    Friend WithEvents qcbExtAcct0 As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents TeltanorAccountClass0 As TELTANORSystem.GUI.Controls.TELTANORAccountClass
+    Friend WithEvents qcbExtAcct9 As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents TeltanorAccountClass9 As TELTANORSystem.GUI.Controls.TELTANORAccountClass
+    Friend WithEvents qcbExtAcct8 As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents TeltanorAccountClass8 As TELTANORSystem.GUI.Controls.TELTANORAccountClass
+    Friend WithEvents qcbExtAcct7 As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents TeltanorAccountClass7 As TELTANORSystem.GUI.Controls.TELTANORAccountClass
+    Friend WithEvents qcbExtAcct6 As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents TeltanorAccountClass6 As TELTANORSystem.GUI.Controls.TELTANORAccountClass
+    Friend WithEvents qcbExtAcct5 As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents TeltanorAccountClass5 As TELTANORSystem.GUI.Controls.TELTANORAccountClass
+    Friend WithEvents qcbExtAcct4 As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+End Class

@@ -1,0 +1,70 @@
+Imports TELTANORSystem.GUI.Controls
+
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents qcbBAMax As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents TeltanorLabel68 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorTextBox16 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents _BudgetActionAllBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents TeltanorLabel70 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents qtbBANo As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents _BudgetActionOneBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents AutoMaticUpdate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbAdd As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsmAdd As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents qcbAddLine As TELTANORSystem.GUI.Controls.TELTANORCommandButton
+    Friend WithEvents TeltanorLabel72 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents qtbQEBADesc As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents TeltanorLabel73 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents qtbBAMainDesc As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents TeltanorLabel74 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents qdtBADate As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker
+    Friend WithEvents qcbDuplicate As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents TeltanorLabel75 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents gBAAcct As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents gBAAmount As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents gBADesc As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SaveLastDIYRMDL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents QEAccount As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QEAmount As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QEAmountMode As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents QEAmountNew As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QEAmountOriginal As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QEFTE As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QEFTEMode As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents QEFTENew As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QEFTEOriginal As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QEDelete As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents QEDesc As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QEDesc2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QEAccountSort As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rbAmt As System.Windows.Forms.RadioButton
+    Friend WithEvents rbExp As System.Windows.Forms.RadioButton
+    Friend WithEvents TeltanorLabel78 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents TeltanorLabel81 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel82 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents qtbCustomEnd As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents qtbCustomStart As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents TeltanorLabel79 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel80 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents qtbExpEnd As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents qtbExpStart As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents TeltanorLabel77 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel76 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents qtbRevEnd As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents qtbRevStart As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents lblRev As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents tsmSetSort As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbSetSort As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbCheck As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsmCheck As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmUncheck As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbUncheck As System.Windows.Forms.ToolStripButton
+    Friend WithEvents qcbOneLocked As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents qcbShowDif As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents gACAmount As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents gACAmountMode As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents gACAmountNew As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class
