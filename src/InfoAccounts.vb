@@ -350,7 +350,7 @@ Public Class InfoAccounts
                 _SearchBudgetData(loopCntr) = New AccountSearchBudgetData("dummy")
                 ' Example of percent done: record 3 of 8 gives 37.5, which CInt rounds to 38.
                 TELTANORSystem.TELTANORNetBase.TELTANORGlobal.ShowProgress(TELTANORSystem.TELTANORNetBase.TELTANORGlobal.ApplicationFriendlyName, "Processing " & loopCntr + 1 & " of " & tmpRecords.Length & " records" & ShowStopWatch(myStopWatch, 4), CInt(((loopCntr + 1) / (tmpRecords.Length)) * 100), True, False, 0)
-                Me._mainForm.DisplayStatus("Processing " & loopCntr + 1 & " of " & tmpRecords.Length & " records")
+                _mainForm.DisplayStatus("Processing " & loopCntr + 1 & " of " & tmpRecords.Length & " records")
                 _SearchBudgetData(loopCntr).Budget = _SearchBudgetData(loopCntr).Budget.FromString(tmpRecords(loopCntr).ToString, _
                                                                     _MySocketProxy.ServerDataType)
             Next

@@ -653,16 +653,16 @@ Public Class InfoQuick
                 Dim pos As Integer
                 Dim tot As Integer
                 For i = 0 To 15
-                    If _FieldNames.Item(i).Name Is Nothing Then Exit For
-                    If _FieldNames.Item(i).Name.Trim.Length <= 0 Then Exit For
+                    If _FieldNames.SortInfo(i).Name Is Nothing Then Exit For
+                    If _FieldNames.SortInfo(i).Name.Trim.Length <= 0 Then Exit For
                     pos = 0
                     tot = 0
                     For j = 0 To 15
-                        If _FieldNames.Item(i).Name = _FieldNames.Result_data.Info(j).Name Then
+                        If _FieldNames.SortInfo(i).Name = _FieldNames.Result_data.Info(j).Name Then
                             ' Offsets are 1 based, hence the -2; pos adds the widths of delimiters
                             ' before the field. For example, a start of 5, a first position of 1
                             ' and one delimiter of width 1 give index 5.
-                            x &= Acct.Substring(_FieldNames.Item(i).FieldsStartingPositionInAcctclass + pos + _FieldNames.Item(i).FirstPositionInFieldToUse - 2, _FieldNames.Item(i).TotalPositionsToUseFromField)
+                            x &= Acct.Substring(_FieldNames.SortInfo(i).FieldsStartingPositionInAcctclass + pos + _FieldNames.SortInfo(i).FirstPositionInFieldToUse - 2, _FieldNames.SortInfo(i).TotalPositionsToUseFromField)
                             Exit For
                         End If
                         ' A Chr(0) delimiter adds no width.

@@ -48,16 +48,16 @@ Partial Public Class frmMain
                 ' becomes "99".
                 .Year = Mid(qcbYear.Text, 3, 2)
                 .Model = qcbModel.Text
-                .AD(0).strAcct = StripAcct(QssAccountClass0.ClipText)
-                .AD(1).strAcct = StripAcct(QssAccountClass1.Text)
-                .AD(2).strAcct = StripAcct(QssAccountClass2.Text)
-                .AD(3).strAcct = StripAcct(QssAccountClass3.Text)
-                .AD(4).strAcct = StripAcct(QssAccountClass4.Text)
-                .AD(5).strAcct = StripAcct(QssAccountClass5.Text)
-                .AD(6).strAcct = StripAcct(QssAccountClass6.Text)
-                .AD(7).strAcct = StripAcct(QssAccountClass7.Text)
-                .AD(8).strAcct = StripAcct(QssAccountClass8.Text)
-                .AD(9).strAcct = StripAcct(QssAccountClass9.Text)
+                .AD(0).strAcct = StripAcct(TeltanorAccountClass0.ClipText)
+                .AD(1).strAcct = StripAcct(TeltanorAccountClass1.Text)
+                .AD(2).strAcct = StripAcct(TeltanorAccountClass2.Text)
+                .AD(3).strAcct = StripAcct(TeltanorAccountClass3.Text)
+                .AD(4).strAcct = StripAcct(TeltanorAccountClass4.Text)
+                .AD(5).strAcct = StripAcct(TeltanorAccountClass5.Text)
+                .AD(6).strAcct = StripAcct(TeltanorAccountClass6.Text)
+                .AD(7).strAcct = StripAcct(TeltanorAccountClass7.Text)
+                .AD(8).strAcct = StripAcct(TeltanorAccountClass8.Text)
+                .AD(9).strAcct = StripAcct(TeltanorAccountClass9.Text)
                 ' Exclude flags are sent as "Y" or "N", never as a boolean.
                 .AD(0).strAcctExc = IIf(qcbExtAcct0.Checked, "Y", "N")
                 .AD(1).strAcctExc = IIf(qcbExtAcct1.Checked, "Y", "N")
@@ -83,7 +83,7 @@ Partial Public Class frmMain
                 .Fields(8).strID = qcbField8.ListItemTag(qcbField8.SelectedIndex)
                 .Fields(9).strID = qcbField9.ListItemTag(qcbField9.SelectedIndex)
                 .Fields(10).strID = qcbField10.ListItemTag(qcbField10.SelectedIndex)
-                .Fields(11).strID = qcbField10.ListItemTag(qcbField11.SelectedIndex)
+                .Fields(11).strID = qcbField11.ListItemTag(qcbField11.SelectedIndex)
 
                 ' When the row's field tag is blank, the From and To values are sent as a single
                 ' space whatever the user typed.
@@ -124,7 +124,7 @@ Partial Public Class frmMain
                 .Fields(8).strFieldExc = IIf(qcbFieldExc8.Checked, "Y", "N")
                 .Fields(9).strFieldExc = IIf(qcbFieldExc9.Checked, "Y", "N")
                 .Fields(10).strFieldExc = IIf(qcbFieldExc10.Checked, "Y", "N")
-                .Fields(11).strFieldExc = IIf(qcbFieldExc1.Checked, "Y", "N")
+                .Fields(11).strFieldExc = IIf(qcbFieldExc11.Checked, "Y", "N")
 
                 ' A single space means no lower dollar bound. It stays that way when the box is
                 ' empty or its text cannot be converted to a number.
@@ -209,7 +209,7 @@ Partial Public Class frmMain
 
             ' While a search runs, the search button shows the cancel icon and tooltip. Both are
             ' restored after the results are handled.
-            tsbSearch.Image = QSSGlobal.GetQSSIcon("icoCANCEL24").ToBitmap
+            tsbSearch.Image = TELTANORGlobal.GetTELTANORIcon("icoCANCEL24").ToBitmap
             tsMain.Items(1).ToolTipText = "Cancel Search [F3]"
 
             'display results
@@ -234,11 +234,11 @@ Partial Public Class frmMain
             If _QuickData IsNot Nothing And _QuickData.RecordCount > 0 Then
                 ' Lets pending UI messages run before the progress window is shown.
                 Application.DoEvents()
-                QSSGlobal.ShowProgress(QSSGlobal.ApplicationFriendlyName, _
+                TELTANORGlobal.ShowProgress(TELTANORGlobal.ApplicationFriendlyName, _
                                        "Received records. Preparing to display.." & _
                                        modMain.ShowStopWatch(modMain.myStopWatch, 4), _
                                        -1, True, False, 0)
-                QSSGlobal.CloseProgress()
+                TELTANORGlobal.CloseProgress()
                 _mainForm.DisplayStatus("Preparing SearchResults Panel..")
                 ' Switches to the results tab before the grid is filled.
                 tabcBudgets.SelectedIndex = 1
@@ -246,7 +246,7 @@ Partial Public Class frmMain
                 _mainForm.DisplayStatus("")
             Else
                 Try
-                    QSSGlobal.CloseProgress()
+                    TELTANORGlobal.CloseProgress()
                 Catch ex As Exception
                 End Try
                 ' A tooltip text of "Cancelled..." is treated as a user cancel. In that case no
@@ -257,13 +257,13 @@ Partial Public Class frmMain
                     MsgBox("No Accounts found", MsgBoxStyle.Exclamation)
                 End If
                 _mainForm.DisplayStatus("No Accounts found")
-                QSSGlobal.CloseProgress()
+                TELTANORGlobal.CloseProgress()
             End If
 
             ' The line count comes from the grid rows, not from RecordCount.
             qtbLines.Text = qgQuick.Rows.Count.ToString
 
-            tsbSearch.Image = QSSGlobal.GetQSSIcon("icoBINOCULR24").ToBitmap
+            tsbSearch.Image = TELTANORGlobal.GetTELTANORIcon("icoBINOCULR24").ToBitmap
             tsMain.Items(1).ToolTipText = "Search [F3]"
 
         End If

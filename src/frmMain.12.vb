@@ -259,7 +259,7 @@ Partial Public Class frmMain
         ' model with status "L" turns it off.
         If _AcctModelData.RecordCount > 0 Then
             mval = Val(modelin.Substring(0, 3))
-            If _AcctModelData.Item(mval).Status11 = "L" Then wVal = False
+            If _AcctModelData.Result_Model(mval).Status11 = "L" Then wVal = False
         End If
         Return wVal
     End Function
@@ -447,9 +447,9 @@ Partial Public Class frmMain
         End Try
 
         ' Bound only after gObjDesc has been filled, so the grid shows the finished descriptions.
-        _BenefitAmountToRowSource.DataSource = _BenefitAmountToRowData.SearchDataAsDataset
-        _BenefitAmountToRowSource.DataMember = "BenefitAmountToRow"
-        qgBenefitAmountToRow.DataSource = _BenefitAmountToRowSource
+        BenefitAmountToRowSource.DataSource = _BenefitAmountToRowData.SearchDataAsDataset
+        BenefitAmountToRowSource.DataMember = "BenefitAmountToRow"
+        qgBenefitAmountToRow.DataSource = BenefitAmountToRowSource
         If _BenefitAmountToRowData.RecordCount > 0 Then
             qgBenefitAmountToRow.Visible = True
             qgBenefitAmountToRow.Editable = False

@@ -191,7 +191,7 @@ Partial Public Class frmMain
     Private Sub qgBudgetAction_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles qgBudgetAction.CellContentDoubleClick
         ' The account page opens only when no budget action is being edited, so unsaved changes
         ' cannot be left behind.
-        If _BudgetActionMode = ControlChars.NullChar Then
+        If _BudgetActionMode = Program_Modes.Inspect Then
             If e.RowIndex > -1 AndAlso e.ColumnIndex = qgBudgetAction.Columns.Item("gBAAcct").Index Then
                 Me.TabcApp.SelectedTab = Me.TabcApp.TabPages.Item("tabpAcct")
                 ' Lets the tab switch finish before the account search runs on the newly shown
@@ -201,7 +201,7 @@ Partial Public Class frmMain
                 InvokeAcctSearch()
                 qgAcct.Focus()
             End If
-        ElseIf _BudgetActionMode > ControlChars.NullChar Then
+        ElseIf _BudgetActionMode <> Program_Modes.Inspect Then
             MsgBox("Please save or cancel changes before changing to Account Maintenance", vbInformation, "Switch to Account Maintenance")
         End If
     End Sub

@@ -28,7 +28,7 @@ Partial Public Class frmMain
 
     Private Sub qgAcct_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles qgAcct.CellMouseClick
         Try
-            If _AcctMode <> enumMode.Inspect Then
+            If _AcctMode <> Program_Modes.Inspect Then
                 ' The unit cost dialog opens only for open rows, and never in Inspect mode.
                 If e.ColumnIndex = qgAcct.Columns("gACUCButton").Index And qgAcct.Rows(e.RowIndex).Cells("gACStatus").Value.ToString = "Open" Then
                     frmUnitCost.ShowDialog()
@@ -66,7 +66,7 @@ Partial Public Class frmMain
 
     Private Sub qgAcct_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles qgAcct.KeyDown
         Try
-            If _AcctMode <> enumMode.Inspect Then
+            If _AcctMode <> Program_Modes.Inspect Then
                 If qgAcct.ColIndex = qgAcct.Columns("gACUCButton").Index And e.KeyCode = Keys.Enter Then
                     ' Suppressing the key keeps the grid from also acting on Enter, so RowIndex
                     ' still points at the row the dialog was opened for.
@@ -326,19 +326,19 @@ Partial Public Class frmMain
         ' the change, and the user must save or abandon first.
         Select Case tabcBenefitMapping.TabPages(OldTabPageIndex).Name
             Case "tabpBenefitAcctclassToColumn"
-                If _BenefitAcctclassToColumnMode <> enumMode.Inspect Then
+                If _BenefitAcctclassToColumnMode <> Program_Modes.Inspect Then
                     MsgBox("You have not saved the changes to this tab. Before going to another tab, press F9 to save your changes to this tab, or else press CTRL+F5 to return to Inspect mode and abandon your changes", MsgBoxStyle.Information, "Unable to change tabs in update mode")
                     e.Cancel = True
                     Exit Sub
                 End If
             Case "tabpBenefitAmountToRow"
-                If _BenefitAmountToRowMode <> enumMode.Inspect Then
+                If _BenefitAmountToRowMode <> Program_Modes.Inspect Then
                     MsgBox("You have not saved the changes to this tab. Before going to another tab, press F9 to save your changes to this tab, or else press CTRL+F5 to return to Inspect mode and abandon your changes", MsgBoxStyle.Information, "Unable to change tabs in update mode")
                     e.Cancel = True
                     Exit Sub
                 End If
             Case "tabpBenefitObjectToRow"
-                If _BenefitObjectToRowMode <> enumMode.Inspect Then
+                If _BenefitObjectToRowMode <> Program_Modes.Inspect Then
                     MsgBox("You have not saved the changes to this tab. Before going to another tab, press F9 to save your changes to this tab, or else press CTRL+F5 to return to Inspect mode and abandon your changes", MsgBoxStyle.Information, "Unable to change tabs in update mode")
                     e.Cancel = True
                     Exit Sub

@@ -11,7 +11,7 @@ Imports QSSSystem.Databases.GLDSYS
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
-    Implements QSSSystem.QSSNetBase.ITerminator
+    Implements TELTANORSystem.TELTANORNetBase.ITerminator
 
     Public Sub New()
         InitializeComponent()
@@ -152,7 +152,7 @@ Partial Public Class frmMain
 #Region "MAIN FORM STANDARD STUFF"
 
 #Region "GLOBAL DATABASE INFO"
-    Private WithEvents _CurrentDistrict As New QSSSystem.Databases.GLDSYS.DISTRICT(Nothing)
+    Private WithEvents _CurrentDistrict As New TELTANORSystem.Databases.GLDSYS.DISTRICT(Nothing)
 #End Region
 
 #Region "MODELS INFO"

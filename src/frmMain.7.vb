@@ -3,7 +3,6 @@ Option Explicit On
 Imports TELTANORSystem.TELTANORNetBase
 Imports TELTANORSystem.TELTANORNetBase.Modules
 Imports TELTANORSystem.TELTANORNetDatabases.TELTANORNetDatabase
-Imports TELTANORSystem.TELTANORNetBase.ITerminator
 Imports TELTANORSystem.TELTANORNetDatabases.NetDatabaseBuildMode
 Imports TELTANORSystem.TELTANORNetDatabases.TELTANORNetDatabaseManager
 Imports TELTANORSystem.GUI.Controls.TELTANORGridNET
