@@ -302,9 +302,10 @@ Public Class InfoModels
             Application.DoEvents()
             ' initialize the search data
             _MaxModels = 0
-            ' "D" and "S" searches keep one slot (index 0); any other value keeps 100 slots, 00 to
-            ' 99.
+            ' A "D" search keeps one slot (index 0), an "S" search the slots up to its model number;
+            ' any other value keeps 100 slots, 00 to 99.
             If (_SearchParms.Sec_WhichModels <> "D") And (_SearchParms.Sec_WhichModels <> "S") Then _MaxModels = 99
+            If _SearchParms.Sec_WhichModels = "S" Then _MaxModels = CInt(Val(EntryPoint._SecuritySettings("BDE001").Substring(3, 1)))
 
             ReDim _SearchData(_MaxModels)
             For i As Integer = 0 To _MaxModels

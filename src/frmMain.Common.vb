@@ -171,10 +171,6 @@ Partial Public Class frmMain
         SetupFieldNamesandAccounts(True)
         GetLatestModelInfo(False)
 
-        _AcctData.Clear()
-        _QuickData.Clear()
-        qgAcct.Visible = False
-        qgQuick.Visible = False
         _BenefitAcctclassToColumnReady = False
         _BenefitObjectToRowReady = False
         _BenefitAmountToRowReady = False
@@ -187,10 +183,14 @@ Partial Public Class frmMain
                     InvokeBenefitAmountToRowSearch()
             End Select
         End If
-        SetMode_ToolBarandStatus()
+        ' The data loaded for the old district and year goes as on a change of model, which also
+        ' sets the toolbar.
+        qcbModel_SelectedIndexChanged(qcbModel, EventArgs.Empty)
     End Sub
 
+    ''' <summary>A district or year chosen (not a list being emptied to refill it).</summary>
     Private Sub qcbDistrictYear_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles qcbDistrict.SelectedIndexChanged, qcbYear.SelectedIndexChanged
+        If CType(sender, ComboBox).SelectedIndex < 0 Then Exit Sub
         If sender Is qcbDistrict AndAlso Not _InitialDIYearSetup Then ApplyDistrictYearRules(TabcApp.SelectedTab)
         DistrictYearChanged()
     End Sub
