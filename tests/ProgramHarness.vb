@@ -89,7 +89,9 @@ Public NotInheritable Class ProgramHarness
     Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             If f Is Form OrElse Not f.Modal Then Continue For
-            Messages.Add(String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)) & " " & f.Text)
+            ' Mono's message box draws its text itself and keeps it in a private field.
+            Dim text = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Messages.Add(If(text IsNot Nothing, CStr(text.GetValue(f)) & " ", "") & String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)) & " " & f.Text)
             f.DialogResult = If(Answers.Count > 0, Answers.Dequeue, If(f.Controls.Cast(Of Control).Any(Function(c) c.Text.Replace("&", "") = "Yes"), DialogResult.Yes, DialogResult.OK))
         Next
     End Sub
