@@ -202,7 +202,7 @@ Partial Public Class frmMain
 
         ' The middle digit of the port comes from the third character of the session port. For
         ' example, Port 12345 gives "3", so the job menu gets PORT=29328.
-        Shell(TELTANORGlobal.TELTANORPathEXE & "\qsscontrolcenter\qssjobmenu.exe" & " PORT=29" & Mid(Trim(Str(TELTANORClass.Port)), 3, 1) & "28, SID=" & TELTANORClass.SessionID & ", MENUGROUP=FINRBUDGET, LEVEL=2, TITLE=Budget Reports/Processes", AppWinStyle.MinimizedFocus)
+        Shell(IO.Path.Combine(TELTANORGlobal.TELTANORPathEXE, "qsscontrolcenter", "qssjobmenu.exe") & " PORT=29" & Mid(Trim(Str(TELTANORClass.Port)), 3, 1) & "28, SID=" & TELTANORClass.SessionID & ", MENUGROUP=FINRBUDGET, LEVEL=2, TITLE=Budget Reports/Processes", AppWinStyle.MinimizedFocus)
 
     End Sub
 

@@ -109,8 +109,10 @@ Namespace TELTANORSystem.TELTANORNetBase
             End Get
         End Property
 
+        ''' <summary>The program's folder: that of its main form's assembly, also when another program hosts it.</summary>
         Public Shared ReadOnly Property TELTANORPathEXE As String
             Get
+                If _terminator IsNot Nothing Then Return Path.GetDirectoryName(_terminator.GetType.Assembly.Location)
                 Return AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c)
             End Get
         End Property
@@ -286,9 +288,19 @@ Namespace TELTANORSystem.TELTANORNetBase
     End Class
 
     Public NotInheritable Class TELTANORAbout
+        ''' <summary>A small window with the program's name and version.</summary>
         Public Shared Sub LaunchAbout()
-            MessageBox.Show(Application.ProductName & " - " & TELTANORGlobal.ApplicationFriendlyName & vbCrLf & "Version " & Application.ProductVersion,
-                            "About " & TELTANORGlobal.ApplicationFriendlyName)
+            ' The program's own assembly (its main form's), also when another program hosts it.
+            Dim program = If(TELTANORGlobal.Terminator IsNot Nothing, TELTANORGlobal.Terminator.GetType.Assembly, Reflection.Assembly.GetEntryAssembly).GetName
+            Using frm As New Form With {.Text = "About " & TELTANORGlobal.ApplicationFriendlyName, .Size = New Size(360, 150), .FormBorderStyle = FormBorderStyle.FixedDialog,
+                                        .MinimizeBox = False, .MaximizeBox = False, .StartPosition = FormStartPosition.CenterScreen}
+                Dim ok As New Button With {.Text = "OK", .DialogResult = DialogResult.OK, .Dock = DockStyle.Bottom}
+                frm.Controls.Add(New Label With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter,
+                                 .Text = TELTANORGlobal.ApplicationFriendlyName & " (" & program.Name & ")" & vbCrLf & "Version " & program.Version.ToString})
+                frm.Controls.Add(ok)
+                frm.AcceptButton = ok
+                frm.ShowDialog()
+            End Using
         End Sub
     End Class
 
