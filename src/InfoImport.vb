@@ -144,7 +144,7 @@ Public Class InfoImport
             'do nothing
         End Try
         Try
-            RemoveHandler EntryPoint._SocketCallBack.NotifyServerTimeout, AddressOf HandleImportCheckTimeout
+            RemoveHandler EntryPoint._SocketCallBack.NotifyServerTimeout, AddressOf HandleImportUpdateTimeout
         Catch ex As Exception
             'do nothing
         End Try
@@ -375,7 +375,7 @@ Public Class InfoImport
 
         Next
 
-        If strServerSendData.Length > 0 Then
+        If Not bFirstTime Then
 
             UpdateSocket.SendCommand(New ServerCommandInfo(UpdateSocket.TaskInfo,
                                     "09",

@@ -313,7 +313,8 @@ Namespace TELTANORSystem.GUI.Controls
         ''' Asks for a comma- or tab-delimited text file and reads it into ImportDataTable, one column
         ''' per import column: the file's fields fill the visible columns in order. Rows that break a
         ''' column rule are left out and listed to the user; with ImportBypassRowsWithDuplicateData a
-        ''' row repeating a no-duplicates value is left out quietly. True when rows were imported.
+        ''' row repeating a no-duplicates value is left out and counted. The rows stay new (unsaved
+        ''' changes). True when rows were imported.
         ''' </summary>
         Public Function ImportUserData() As Boolean
             If _defs.Length = 0 Then Return False
@@ -393,7 +394,6 @@ Namespace TELTANORSystem.GUI.Controls
                 MsgBox(report.ToString, MsgBoxStyle.Exclamation, "Import data")
             End If
             If table.Rows.Count = 0 Then Return False
-            table.AcceptChanges()
             _importSet = New DataSet("Import")
             _importSet.Tables.Add(table)
             Return True
