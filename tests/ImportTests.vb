@@ -24,6 +24,13 @@ Public Class ImportTests
         p.Click(p.Form.tsmChange)
     End Sub
 
+    ''' <summary>A double click on the account cell of the given row.</summary>
+    Private Shared Sub DoubleClickAccount(ByVal p As ProgramHarness, ByVal row As Integer)
+        p.Form.qgImport.CurrentCell = p.Form.qgImport.Rows(row).Cells("gImpAcctclass")
+        GetType(DataGridView).GetMethod("OnCellContentDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p.Form.qgImport, {New DataGridViewCellEventArgs(p.Form.qgImport.CurrentCell.ColumnIndex, row)})
+        p.Pump()
+    End Sub
+
     Private Shared Function Cells(ByVal p As ProgramHarness, ByVal column As String) As String()
         Return p.Form.qgImport.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells(column).Value)).ToArray
     End Function
@@ -88,9 +95,7 @@ Public Class ImportTests
             Assert.Contains(lines, Function(l) l.StartsWith("012600102703000000") AndAlso l.Contains("250.50") AndAlso l.Contains("New routes"))
 
             ' Double-clicking an imported account opens it on Account Maintenance.
-            p.Form.qgImport.CurrentCell = p.Form.qgImport.Rows(1).Cells("gImpAcctclass")
-            GetType(DataGridView).GetMethod("OnCellContentDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p.Form.qgImport, {New DataGridViewCellEventArgs(p.Form.qgImport.Columns("gImpAcctclass").Index, 1)})
-            p.Pump()
+            DoubleClickAccount(p, 1)
             Assert.Same(p.Form.tabpAcct, p.Form.TabcApp.SelectedTab)
             Assert.Equal("10-270-300-0000", p.Form.qacAccount.FormattedText)
             Assert.Contains(p.Form.qgAcct.Rows.Cast(Of DataGridViewRow), Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) Convert.ToString(c.Value) = "New routes"))
@@ -98,12 +103,18 @@ Public Class ImportTests
     End Sub
 
     <Fact>
-    Public Sub CheckMarksErrorsAndStaysInCheckMode()
-        Using p As New ProgramHarness()
-            ImportFile(p, "Allowed", "10-110-100-0001,1,0", "99-999-999-9999,1,0", "10-260-500-0000,1,0", "10-110-400-0001,1,0")
+    Public Sub CheckMarksErrorsAndWarningsAndStaysInCheckMode()
+        ' Account 10-110-100-0002 is locked in this copy of the data.
+        Dim lockOne = Sub(folder As String)
+                          Dim f = Path.Combine(folder, "accounts.txt")
+                          File.WriteAllLines(f, File.ReadAllLines(f).Select(Function(l) If(l.StartsWith("0126101101000002"), l.Replace("OADMN", "LADMN"), l)))
+                      End Sub
+        Using p As New ProgramHarness(prepare:=lockOne)
+            ImportFile(p, "Allowed", "10-110-100-0001,1,0", "99-999-999-9999,1,0", "10-260-500-0000,1,0", "10-110-100-0002,1,0")
             CheckData(p)
-            Assert.Equal({"", "ERROR: Acctclass is not in the GL chart of accounts", "ERROR: Acctclass is inactive in the GL chart of accounts", ""}, Cells(p, "gImpStatusDescription"))
-            Assert.Equal("Check Complete...  Errors: 2 - Check 'Status Desc' Column", p.Form._SSManager.MessagePanel.Text)
+            Assert.Equal({"", "ERROR: Acctclass is not in the GL chart of accounts", "ERROR: Acctclass is inactive in the GL chart of accounts", "WARN: Account is locked"}, Cells(p, "gImpStatusDescription"))
+            Assert.Equal("Check Complete...  Errors: 2  Warnings: 1 - Check 'Status Desc' Column", p.Form._SSManager.MessagePanel.Text)
+            Assert.Empty(p.Messages)
             Assert.Equal("Check", p.Form._SSManager.DataAccessModePanel.Text)
             Assert.False(p.Form.tsmSave.Enabled)
         End Using
@@ -117,6 +128,17 @@ Public Class ImportTests
             CheckData(p)
             Assert.Contains("Maximum number of import errors reached", p.Messages.Single)
             Assert.Equal(20, Cells(p, "gImpStatusDescription").Count(Function(s) s.StartsWith("ERROR:")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DoubleClickIsRefusedUntilTheImportIsSavedOrAbandoned()
+        Using p As New ProgramHarness()
+            ImportFile(p, "Allowed", "10-110-100-0001,1000,2")
+            p.Click(p.Form.tsmChange)
+            DoubleClickAccount(p, 0)
+            Assert.Equal("OK Switch to Account Maintenance", p.Messages.Single)
+            Assert.Same(p.Form.tabpImport, p.Form.TabcApp.SelectedTab)
         End Using
     End Sub
 
