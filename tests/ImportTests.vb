@@ -12,8 +12,6 @@ Public Class ImportTests
         IO.File.WriteAllLines(file, {Header}.Concat(lines))
         TELTANORGridNET.ChooseFile = Function(title, save) file
         p.Form.TabcApp.SelectedTab = p.Form.tabpImport
-        ' The toolbar refresh on a tab change is issue 10's (TabcApp.SelectedIndexChanged); until it is merged, do it here.
-        GetType(frmMain).GetMethod("SetMode_ToolBarandStatus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p.Form, Nothing)
         p.Form.qcbDuplicate.Text = duplicates
         p.Click(p.Form.tsmImport)
     End Sub
@@ -68,7 +66,8 @@ Public Class ImportTests
         Using p As New ProgramHarness()
             Dim bad = {",100,1", "10-110-100-001,100,1", "10-110-100-00011,100,1", "10-110-100-0001,99999999999,1", "10-110-100-0001,100,1000", "10-110-100-0001,ten,1", "10-110-100-0001,1,1,,1234567890123456789012345678901"}
             ImportFile(p, "Allowed", bad)
-            Assert.Equal({"OK Import data", "OK Import data"}, p.Messages)
+            Assert.Contains("were not imported", p.Messages(0))
+            Assert.StartsWith("No data imported", p.Messages(1))
             Assert.False(p.Form.qgImport.Visible)
             ImportFile(p, "Allowed", bad.Concat({"10-110-400-0001,1,1"}).ToArray)
             Assert.Equal(3, p.Messages.Count)
@@ -137,7 +136,7 @@ Public Class ImportTests
             ImportFile(p, "Allowed", "10-110-100-0001,1000,2")
             p.Click(p.Form.tsmChange)
             DoubleClickAccount(p, 0)
-            Assert.Equal("OK Switch to Account Maintenance", p.Messages.Single)
+            Assert.StartsWith("Please save or cancel changes before", p.Messages.Single)
             Assert.Same(p.Form.tabpImport, p.Form.TabcApp.SelectedTab)
         End Using
     End Sub
@@ -149,7 +148,7 @@ Public Class ImportTests
             p.Click(p.Form.tsmChange)
             p.Answers.Enqueue(DialogResult.No)
             p.Click(p.Form.tsmInspect)
-            Assert.Equal("Yes No Save Changes?", p.Messages.Single)
+            Assert.EndsWith("Yes No Save Changes?", p.Messages.Single)
             Assert.Equal(0, p.Form.qgImport.RowCount)
             Assert.Equal("Inspect", p.Form._SSManager.DataAccessModePanel.Text)
         End Using
