@@ -299,7 +299,7 @@ Public Class InfoBudgetAction
         TELTANORNetBase.TELTANORGlobal.ShowProgress(TELTANORNetBase.TELTANORGlobal.ApplicationFriendlyName, "Processing Budget Action Update" & modMain.ShowStopWatch(modMain.myStopWatch, 4), 1, True, False, 0)
         ' Header layout: district, year and model, then "Y000000", the action date as yyyyMMdd,
         ' the description as stored, and 30 spaces.
-        ns = Format(_SearchParms.District, "00") & Format(_SearchParms.Year, "00") & Format(Left(_SearchParms.Model, 2), "00") & "Y000000" & Format((_BudgetActionDate), "yyyyMMdd") & _BudgetActionDescription & StrDup(30, " ").Substring(0, 30)
+        ns = Format(Val(_SearchParms.District), "00") & Format(Val(_SearchParms.Year), "00") & Format(Val(Left(_SearchParms.Model, 2)), "00") & "Y000000" & Format((_BudgetActionDate), "yyyyMMdd") & _BudgetActionDescription & StrDup(30, " ").Substring(0, 30)
         UpdateSocket.SendCommand(New ConstantsAndStructures.TELTANORDataStructures.ServerCommandInfo(UpdateSocket.TaskInfo, "04", "02", "01", "Y", ns, "QUICK", "QUICK", 130, 0))
         ns = ""
         ' Each row becomes a fixed 137-character record: account 50, amount 17, 9 spaces,

@@ -84,7 +84,7 @@ Partial Public Class frmMain
                 qgBenefitAmountToRow.Editable = editing And tabcBenefitMapping.SelectedTab.Name = "tabpBenefitAmountToRow"
             Case "tabpBudgetAction"
                 canSearch = inspect And Not baEntry
-                canSave = baEntry And editing And unlocked And qgBudgetAction.RowCount > 0
+                canSave = baEntry And editing And unlocked
                 canChange = baEntry And inspect And unlocked And qgBudgetAction.RowCount > 0
                 canAdd = baEntry And unlocked
                 canDelete = baEntry And editing

@@ -80,8 +80,9 @@ Partial Public Class frmMain
         qtbBATotal.Text = Format(GridSum(qgBudgetAction, "gBAAmount"), "N2")
     End Sub
 
-    ''' <summary>Budget Action search totals, in the status strip: lines found and their amount.</summary>
+    ''' <summary>Budget Action search totals, in the status strip: lines found and their amount, or that none were found.</summary>
     Private Sub ShowTotalsAll()
+        If _BudgetActionData.RecordCountAll = 0 Then DisplayStatus("No budget actions found") : Exit Sub
         DisplayStatus("Budget action lines: " & _BudgetActionData.RecordCountAll & "   Total amount: " & Format(GridSum(qgBudgetActionSearchResults, "gBASearchAmount"), "N2"))
     End Sub
 

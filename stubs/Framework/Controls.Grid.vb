@@ -45,6 +45,12 @@ Namespace TELTANORSystem.GUI.Controls
             End Set
         End Property
 
+        ' Mono leaves the inherited row style without a font; the grid's own font is what it inherits.
+        Protected Overrides Sub OnRowPostPaint(ByVal e As DataGridViewRowPostPaintEventArgs)
+            If e.InheritedRowStyle.Font Is Nothing Then e.InheritedRowStyle.Font = If(DefaultCellStyle.Font, Font)
+            MyBase.OnRowPostPaint(e)
+        End Sub
+
         Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
             MyBase.OnHandleCreated(e)
             MyBase.AutoSizeColumnsMode = _autoSizeColumnsMode
@@ -131,6 +137,29 @@ Namespace TELTANORSystem.GUI.Controls
 
         Public Sub RemoveRow(ByVal rowIndex As Integer)
             If rowIndex >= 0 AndAlso rowIndex < Rows.Count Then RemoveRow(Rows(rowIndex))
+        End Sub
+
+        Private _boundSource As BindingSource
+
+        ''' <summary>As on .NET, a row added to a bound binding source (AddNew) becomes its current
+        ''' item and shows once: Mono leaves the position where it was and shows a second row when the
+        ''' new row is committed.</summary>
+        Protected Overrides Sub OnDataSourceChanged(ByVal e As EventArgs)
+            If _boundSource IsNot Nothing Then RemoveHandler _boundSource.ListChanged, AddressOf BoundItemAdded
+            _boundSource = TryCast(DataSource, BindingSource)
+            If _boundSource IsNot Nothing Then AddHandler _boundSource.ListChanged, AddressOf BoundItemAdded
+            MyBase.OnDataSourceChanged(e)
+        End Sub
+
+        Private Sub BoundItemAdded(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs)
+            If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded OrElse e.NewIndex >= _boundSource.Count Then Return
+            Dim item = TryCast(_boundSource(e.NewIndex), DataRowView)
+            If item Is Nothing Then Return
+            If item.IsNew Then
+                _boundSource.Position = e.NewIndex
+            ElseIf Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow) > _boundSource.Count Then
+                _boundSource.ResetBindings(False)
+            End If
         End Sub
 
         ''' <summary>Writes the visible columns and rows, as shown, to a CSV file the user picks.</summary>
