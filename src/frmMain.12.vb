@@ -316,6 +316,8 @@ Partial Public Class frmMain
     Private Sub InvokeBenefitAmountToRowSearch()
         ShowProgress(ApplicationFriendlyName, "Processing Benefit Amount To Row Search" & ShowStopWatch(myStopWatch, 4), 1, True, False, 0)
         If _ReadyToProcessData = True Then
+            ' The rows are named from the Object to Row map, so it is read first when stale.
+            If Not _BenefitObjectToRowReady Then InvokeBenefitObjectToRowSearch()
             Dim rowParms As InfoBenefitAmountToRow.BenefitAmountToRowSearchParms = _BenefitAmountToRowData.SearchParms
             rowParms.District = qcbDistrict.Text
             rowParms.Year = Mid(qcbYear.Text, 3, 2)

@@ -101,7 +101,7 @@ Partial Public Class frmMain
                                 qgBenefitAcctclassToColumn.Columns("gBenAtoCAcctclass").HeaderText = TeltanorAccountClass0.AcctTitle.ToString()
                             End If
                             _BenefitAcctclassToColumnStatusText = _SSManager.getStatusMessage()
-                        Case "tabpBenefitAmounttorow"
+                        Case "tabpBenefitAmountToRow"
                             _BenefitAmountToRowStatusText = _SSManager.getStatusMessage()
                         Case "tabpBenefitObjectToRow"
                             _BenefitObjectToRowStatusText = _SSManager.getStatusMessage()
@@ -144,7 +144,7 @@ Partial Public Class frmMain
                     Case "tabpBenefitAcctclassToColumn" 'the first tab in tabc
                         If Not _BenefitObjectToRowReady Then InvokeBenefitObjectToRowSearch()
                         If Not _BenefitAcctclassToColumnReady Then InvokeBenefitAcctclassToColumnSearch()
-                    Case "tabpBenefitAmounttorow"
+                    Case "tabpBenefitAmountToRow"
                         If Not _BenefitAmountToRowReady Then InvokeBenefitAmountToRowSearch()
                     Case "tabpBenefitObjectToRow"
                         If Not _BenefitObjectToRowReady Then InvokeBenefitObjectToRowSearch()

@@ -102,10 +102,10 @@ Partial Public Class frmMain
                 Try
                     ' Zero and non-numeric values show as blank.
                     If CDbl(e.Value) <> 0 Then
-                        ' The unit type is read from the column directly to the left of the
+                        ' The unit type is read from the column two to the left of the
                         ' amount, so column order matters. "Dollar" shows 2 decimals (12.5 ->
                         ' "12.50"); anything else shows 4 (12.5 -> "12.5000").
-                        If qgBenefitAmountToRow.Rows(e.RowIndex).Cells(e.ColumnIndex - 1).Value.ToString = "Dollar" Then
+                        If qgBenefitAmountToRow.Rows(e.RowIndex).Cells(e.ColumnIndex - 2).Value.ToString = "Dollar" Then
                             e.Value = String.Format("{0:####0.00}", CDbl(Val(e.Value)))
                         Else
                             e.Value = String.Format("{0:###0.0000}", CDbl(Val(e.Value)))

@@ -45,6 +45,21 @@ Namespace TELTANORSystem.GUI.Controls
             End Set
         End Property
 
+        ' Mono leaves the inherited row style without a font; the grid's own font is what it inherits.
+        Protected Overrides Sub OnRowPostPaint(ByVal e As DataGridViewRowPostPaintEventArgs)
+            If e.InheritedRowStyle.Font Is Nothing Then e.InheritedRowStyle.Font = If(DefaultCellStyle.Font, Font)
+            MyBase.OnRowPostPaint(e)
+        End Sub
+
+        ' As .NET's grid does, an error in painting (a CellFormatting handler, say) ends this paint
+        ' quietly; Mono's grid would let it end the program.
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            Try
+                MyBase.OnPaint(e)
+            Catch ex As Exception When Not TypeOf ex Is OutOfMemoryException
+            End Try
+        End Sub
+
         Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
             MyBase.OnHandleCreated(e)
             MyBase.AutoSizeColumnsMode = _autoSizeColumnsMode
