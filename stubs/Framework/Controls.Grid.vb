@@ -51,6 +51,15 @@ Namespace TELTANORSystem.GUI.Controls
             MyBase.OnRowPostPaint(e)
         End Sub
 
+        ' As .NET's grid does, an error in painting (a CellFormatting handler, say) ends this paint
+        ' quietly; Mono's grid would let it end the program.
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            Try
+                MyBase.OnPaint(e)
+            Catch ex As Exception When Not TypeOf ex Is OutOfMemoryException
+            End Try
+        End Sub
+
         Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
             MyBase.OnHandleCreated(e)
             MyBase.AutoSizeColumnsMode = _autoSizeColumnsMode
