@@ -112,8 +112,9 @@ Partial Public Class frmMain
                         End If
                 End Select
                 ' The edit is committed again so the recomputed value is stored before focus moves
-                ' on.
+                ' on, and the totals follow it (Mono validates the cell before this event, not after).
                 qgQuick.EndEdit()
+                ShowQuickTotals()
             End If
         Catch ex As Exception
             'Do Nothing

@@ -58,10 +58,10 @@ Partial Public Class frmMain
             Case "tabpQuick"
                 canSearch = inspect And Not quickEntry
                 canSave = editing And unlocked
-                canChange = inspect And quickEntry And unlocked And qgQuick.RowCount > 0
+                canChange = inspect And quickEntry And unlocked And _QuickData.RecordCount > 0
                 canCheck = quickEntry And editing
                 canSort = quickEntry And _FieldNames.Have_Data
-                canImport = quickEntry And editing And qgQuick.RowCount > 0
+                canImport = quickEntry And unlocked And _QuickData.RecordCount > 0
             Case "tabpAcct"
                 canSearch = inspect
                 canSave = editing And unlocked

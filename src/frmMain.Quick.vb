@@ -28,6 +28,12 @@ Partial Public Class frmMain
                                                       TeltanorAccountClass5, TeltanorAccountClass6, TeltanorAccountClass7, TeltanorAccountClass8, TeltanorAccountClass9, qacAccount, qacBAAcct}
                 box.SetLayout(lengths.ToArray, "-"c)
             Next
+            ' The account filters start over in the district's layout: the first takes every
+            ' account, the others are blank; what was typed stays in their lists.
+            For n As Integer = 0 To 9
+                Dim box As TELTANORAccountClass = CType(tabpFilter.Controls("TeltanorAccountClass" & n), TELTANORAccountClass)
+                box.Text = IIf(n = 0, box.FormatAcct(New String("?"c, lengths.Sum)), "")
+            Next
         End If
 
         For n As Integer = 0 To 11
@@ -70,6 +76,26 @@ Partial Public Class frmMain
             End If
             box.Enabled = chosen
         Next
+    End Sub
+
+    ''' <summary>
+    ''' The budget action number is typed only when the model's district does not number actions
+    ''' itself; ticking "create a budget action" opens the box for it.
+    ''' </summary>
+    Private Sub qcbCreateBudgetAction_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles qcbCreateBudgetAction.CheckedChanged
+        qtbActionNumber.Editable = qcbCreateBudgetAction.Checked And Not _ModelMaintData.BudgetActionAutoNumber
+    End Sub
+
+    ''' <summary>
+    ''' A number from 1 to 999999 is shown with six digits; anything else goes back to "**AUTO**",
+    ''' or to blank when the number must be typed.
+    ''' </summary>
+    Private Sub qtbActionNumber_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles qtbActionNumber.LostFocus
+        If IsNumeric(qtbActionNumber.Text) AndAlso Val(qtbActionNumber.Text) >= 1 AndAlso Val(qtbActionNumber.Text) <= 999999 Then
+            qtbActionNumber.Text = Format(Val(qtbActionNumber.Text), "000000")
+        Else
+            qtbActionNumber.Text = IIf(_ModelMaintData.BudgetActionAutoNumber, "**AUTO**", "")
+        End If
     End Sub
 
 End Class

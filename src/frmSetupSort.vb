@@ -23,7 +23,7 @@ Public Class frmSetupSort
         field.Items.Add("")
         With _mainForm.FieldNames.Result_data
             For j As Integer = 0 To 15
-                If .Info(j).Name IsNot Nothing AndAlso .Info(j).Name.Trim <> "" Then field.Items.Add(.Info(j).Name)
+                If .Info(j).Name IsNot Nothing AndAlso .Info(j).Name.Trim <> "" Then field.Items.Add(.Info(j).Name.Trim)
             Next
         End With
         grdFields.Columns.Add(field)
@@ -35,7 +35,7 @@ Public Class frmSetupSort
         For i As Integer = 0 To 15
             Dim s As FieldNames.SortFieldInfo = _mainForm.FieldNames(i)
             If s.Name IsNot Nothing AndAlso s.Name.Trim <> "" Then
-                grdFields.Rows.Add(s.Name, s.FirstPositionInFieldToUse.ToString, s.TotalPositionsToUseFromField.ToString)
+                grdFields.Rows.Add(s.Name.Trim, s.FirstPositionInFieldToUse.ToString, s.TotalPositionsToUseFromField.ToString)
             Else
                 grdFields.Rows.Add("", "", "")
             End If
@@ -63,7 +63,7 @@ Public Class frmSetupSort
         If name Is Nothing OrElse name.Trim = "" Then Return -1
         With _mainForm.FieldNames.Result_data
             For j As Integer = 0 To 15
-                If .Info(j).Name = name Then Return j
+                If .Info(j).Name IsNot Nothing AndAlso .Info(j).Name.Trim = name.Trim Then Return j
             Next
         End With
         Return -1
