@@ -275,7 +275,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Function FormatFieldValue(ByVal val As String, ByVal len As Integer, ByVal asValue As Boolean) As String
         If asValue Then
-            Return Microsoft.VisualBasic.Right("00000000" & Format("{0:F0}", val), len)
+            Return Microsoft.VisualBasic.Right("00000000" & String.Format("{0:F0}", val), len)
         Else
             Return " "
         End If
