@@ -139,6 +139,27 @@ Namespace TELTANORSystem.GUI.Controls
             If rowIndex >= 0 AndAlso rowIndex < Rows.Count Then RemoveRow(Rows(rowIndex))
         End Sub
 
+        ' Mono's grid cannot parse an emptied number cell, so it keeps the cell in edit mode and
+        ' the user cannot leave it. Before a click or a move key the empty entry is stored as the
+        ' data source's null, as the grid does elsewhere.
+        Private Sub StoreEmptyEdit()
+            If Not IsCurrentCellInEditMode OrElse Not "".Equals(CurrentCell.EditedFormattedValue) Then Return
+            CurrentCell.Value = CurrentCell.InheritedStyle.DataSourceNullValue
+            CancelEdit()
+        End Sub
+
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            StoreEmptyEdit()
+            MyBase.OnMouseDown(e)
+        End Sub
+
+        Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+            Select Case keyData And Keys.KeyCode
+                Case Keys.Tab, Keys.Enter, Keys.Up, Keys.Down, Keys.PageUp, Keys.PageDown : StoreEmptyEdit()
+            End Select
+            Return MyBase.ProcessCmdKey(msg, keyData)
+        End Function
+
         ''' <summary>Writes the visible columns and rows, as shown, to a CSV file the user picks.</summary>
         Public Sub OutputGrid()
             Dim fileName = PickFile("Save grid as", True, FileSaveLocation)
