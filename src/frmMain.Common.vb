@@ -58,10 +58,10 @@ Partial Public Class frmMain
             Case "tabpQuick"
                 canSearch = inspect And Not quickEntry
                 canSave = editing And unlocked
-                canChange = inspect And quickEntry And unlocked And qgQuick.RowCount > 0
+                canChange = inspect And quickEntry And unlocked And _QuickData.RecordCount > 0
                 canCheck = quickEntry And editing
                 canSort = quickEntry And _FieldNames.Have_Data
-                canImport = quickEntry And editing And qgQuick.RowCount > 0
+                canImport = quickEntry And unlocked And _QuickData.RecordCount > 0
             Case "tabpAcct"
                 canSearch = inspect
                 canSave = editing And unlocked
@@ -84,7 +84,7 @@ Partial Public Class frmMain
                 qgBenefitAmountToRow.Editable = editing And tabcBenefitMapping.SelectedTab.Name = "tabpBenefitAmountToRow"
             Case "tabpBudgetAction"
                 canSearch = inspect And Not baEntry
-                canSave = baEntry And editing And unlocked And qgBudgetAction.RowCount > 0
+                canSave = baEntry And editing And unlocked
                 canChange = baEntry And inspect And unlocked And qgBudgetAction.RowCount > 0
                 canAdd = baEntry And unlocked
                 canDelete = baEntry And editing

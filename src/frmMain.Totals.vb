@@ -20,7 +20,7 @@ Partial Public Class frmMain
         Dim fteAmount As Decimal = GridSum(qgAcct, "gACAmountNew", Function(r) Not IsDBNull(r("gACFTENew")) AndAlso CDec(r("gACFTENew")) > 0)
         qtbTotalAmount.Text = Format(amount, "C2")
         qtbTotalFTE.Text = Format(fte, "N4")
-        qtbTotalUC.Text = IIf(fte > 0, Format(fteAmount / fte, "C4"), "")
+        qtbTotalUC.Text = If(fte > 0, Format(fteAmount / fte, "C4"), "")
         Dim working As Decimal = _AcctData.Result_GLAccount.Working
         qtbWorking.Text = Format(working, "C2")
         qtbAffectofChange.Text = Format(amount - working, "C2")
@@ -80,8 +80,9 @@ Partial Public Class frmMain
         qtbBATotal.Text = Format(GridSum(qgBudgetAction, "gBAAmount"), "N2")
     End Sub
 
-    ''' <summary>Budget Action search totals, in the status strip: lines found and their amount.</summary>
+    ''' <summary>Budget Action search totals, in the status strip: lines found and their amount, or that none were found.</summary>
     Private Sub ShowTotalsAll()
+        If _BudgetActionData.RecordCountAll = 0 Then DisplayStatus("No budget actions found") : Exit Sub
         DisplayStatus("Budget action lines: " & _BudgetActionData.RecordCountAll & "   Total amount: " & Format(GridSum(qgBudgetActionSearchResults, "gBASearchAmount"), "N2"))
     End Sub
 

@@ -45,6 +45,21 @@ Namespace TELTANORSystem.GUI.Controls
             End Set
         End Property
 
+        ' Mono leaves the inherited row style without a font; the grid's own font is what it inherits.
+        Protected Overrides Sub OnRowPostPaint(ByVal e As DataGridViewRowPostPaintEventArgs)
+            If e.InheritedRowStyle.Font Is Nothing Then e.InheritedRowStyle.Font = If(DefaultCellStyle.Font, Font)
+            MyBase.OnRowPostPaint(e)
+        End Sub
+
+        ' As .NET's grid does, an error in painting (a CellFormatting handler, say) ends this paint
+        ' quietly; Mono's grid would let it end the program.
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            Try
+                MyBase.OnPaint(e)
+            Catch ex As Exception When Not TypeOf ex Is OutOfMemoryException
+            End Try
+        End Sub
+
         Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
             MyBase.OnHandleCreated(e)
             MyBase.AutoSizeColumnsMode = _autoSizeColumnsMode
@@ -132,6 +147,50 @@ Namespace TELTANORSystem.GUI.Controls
         Public Sub RemoveRow(ByVal rowIndex As Integer)
             If rowIndex >= 0 AndAlso rowIndex < Rows.Count Then RemoveRow(Rows(rowIndex))
         End Sub
+
+        Private _boundSource As BindingSource
+
+        ''' <summary>As on .NET, a row added to a bound binding source (AddNew) becomes its current
+        ''' item and shows once: Mono leaves the position where it was and shows a second row when the
+        ''' new row is committed.</summary>
+        Protected Overrides Sub OnDataSourceChanged(ByVal e As EventArgs)
+            If _boundSource IsNot Nothing Then RemoveHandler _boundSource.ListChanged, AddressOf BoundItemAdded
+            _boundSource = TryCast(DataSource, BindingSource)
+            If _boundSource IsNot Nothing Then AddHandler _boundSource.ListChanged, AddressOf BoundItemAdded
+            MyBase.OnDataSourceChanged(e)
+        End Sub
+
+        Private Sub BoundItemAdded(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs)
+            If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded OrElse e.NewIndex >= _boundSource.Count Then Return
+            Dim item = TryCast(_boundSource(e.NewIndex), DataRowView)
+            If item Is Nothing Then Return
+            If item.IsNew Then
+                _boundSource.Position = e.NewIndex
+            ElseIf Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow) > _boundSource.Count Then
+                _boundSource.ResetBindings(False)
+            End If
+        End Sub
+
+        ' Mono's grid cannot parse an emptied number cell, so it keeps the cell in edit mode and
+        ' the user cannot leave it. Before a click or a move key the empty entry is stored as the
+        ' data source's null, as the grid does elsewhere.
+        Private Sub StoreEmptyEdit()
+            If Not IsCurrentCellInEditMode OrElse Not "".Equals(CurrentCell.EditedFormattedValue) Then Return
+            CurrentCell.Value = CurrentCell.InheritedStyle.DataSourceNullValue
+            CancelEdit()
+        End Sub
+
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            StoreEmptyEdit()
+            MyBase.OnMouseDown(e)
+        End Sub
+
+        Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+            Select Case keyData And Keys.KeyCode
+                Case Keys.Tab, Keys.Enter, Keys.Up, Keys.Down, Keys.PageUp, Keys.PageDown : StoreEmptyEdit()
+            End Select
+            Return MyBase.ProcessCmdKey(msg, keyData)
+        End Function
 
         ''' <summary>Writes the visible columns and rows, as shown, to a CSV file the user picks.</summary>
         Public Sub OutputGrid()
@@ -313,7 +372,8 @@ Namespace TELTANORSystem.GUI.Controls
         ''' Asks for a comma- or tab-delimited text file and reads it into ImportDataTable, one column
         ''' per import column: the file's fields fill the visible columns in order. Rows that break a
         ''' column rule are left out and listed to the user; with ImportBypassRowsWithDuplicateData a
-        ''' row repeating a no-duplicates value is left out quietly. True when rows were imported.
+        ''' row repeating a no-duplicates value is left out and counted. The rows stay new (unsaved
+        ''' changes). True when rows were imported.
         ''' </summary>
         Public Function ImportUserData() As Boolean
             If _defs.Length = 0 Then Return False
@@ -393,7 +453,6 @@ Namespace TELTANORSystem.GUI.Controls
                 MsgBox(report.ToString, MsgBoxStyle.Exclamation, "Import data")
             End If
             If table.Rows.Count = 0 Then Return False
-            table.AcceptChanges()
             _importSet = New DataSet("Import")
             _importSet.Tables.Add(table)
             Return True
