@@ -26,7 +26,6 @@ Public Class ModelsTests
         g.CurrentCell = g.Rows(row).Cells("Desc")
         g.BeginEdit(True)
         g.EditingControl.Text = text
-        g.CommitEdit(DataGridViewDataErrorContexts.Commit)
         g.CurrentCell = g.Rows(row).Cells("Model")
         p.Pump()
     End Sub
@@ -101,7 +100,7 @@ Public Class ModelsTests
             p.Click(f.tsmChange)
             f.qgModels.CurrentCell = f.qgModels.Rows(1).Cells("Desc")
             p.Click(f.tsmDelete)
-            Assert.Contains(p.Messages, Function(m) m.EndsWith("Delete Model"))
+            Assert.Contains(p.Messages, Function(m) m.Contains("Really Delete this model"))
             Assert.Equal("Deleted by user|Closed", Cell(p, 1, "Desc") & "|" & Cell(p, 1, "Status"))
             p.Click(f.tsmSave)
             Assert.Equal("00 Adopted budget;02 Prior revision", ModelList(p))

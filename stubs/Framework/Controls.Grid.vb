@@ -192,6 +192,15 @@ Namespace TELTANORSystem.GUI.Controls
             Return MyBase.ProcessCmdKey(msg, keyData)
         End Function
 
+        ' .NET stores the typed value before CellValidated; Mono's CommitEdit raises CellValidated
+        ' first and stores the value after, so the handlers would read the old value.
+        Protected Overrides Sub OnCellValidated(ByVal e As DataGridViewCellEventArgs)
+            If IsCurrentCellInEditMode AndAlso e.RowIndex = CurrentCellAddress.Y AndAlso e.ColumnIndex = CurrentCellAddress.X Then
+                CurrentCell.Value = CurrentCell.ParseFormattedValue(CurrentCell.EditedFormattedValue, CurrentCell.InheritedStyle, Nothing, Nothing)
+            End If
+            MyBase.OnCellValidated(e)
+        End Sub
+
         ''' <summary>Writes the visible columns and rows, as shown, to a CSV file the user picks.</summary>
         Public Sub OutputGrid()
             Dim fileName = PickFile("Save grid as", True, FileSaveLocation)
