@@ -48,6 +48,20 @@ Public Class ModelsTests
     End Sub
 
     <Fact>
+    Public Sub ChangingTheYearClearsTheLinesQuickEntryHadLoaded()
+        Using p As New ProgramHarness
+            p.Form.tabcBudgets.SelectedTab = p.Form.tabpFilter
+            p.Pump()
+            p.Click(p.Form.tsmSearch)
+            Assert.True(p.Form.qgQuick.Visible)
+            p.Form.qcbYear.SelectedIndex = p.Form.qcbYear.Items.IndexOf("2025")
+            p.Pump()
+            Assert.False(p.Form.qgQuick.Visible)
+            Assert.Equal("0", p.Form.qtbLines.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub RevenueAndExpenseAreSummedFromTheModelsBudgetLinesByAccountType()
         ' Model 01 of 2026 holds the lines of model 00 plus 3,750 revenue and 11,250 expense.
         Using p = Open(year:="2026")
@@ -104,6 +118,7 @@ Public Class ModelsTests
             Assert.Equal("Deleted by user|Closed", Cell(p, 1, "Desc") & "|" & Cell(p, 1, "Status"))
             p.Click(f.tsmSave)
             Assert.Equal("00 Adopted budget;02 Prior revision", ModelList(p))
+            Assert.Contains(File.ReadAllLines(Path.Combine(p.DataFolder, "models.txt")), Function(l) l.StartsWith("01250101") AndAlso l.Contains("Deleted by user"))
         End Using
     End Sub
 
