@@ -20,7 +20,7 @@ Partial Public Class frmMain
         Dim fteAmount As Decimal = GridSum(qgAcct, "gACAmountNew", Function(r) Not IsDBNull(r("gACFTENew")) AndAlso CDec(r("gACFTENew")) > 0)
         qtbTotalAmount.Text = Format(amount, "C2")
         qtbTotalFTE.Text = Format(fte, "N4")
-        qtbTotalUC.Text = IIf(fte > 0, Format(fteAmount / fte, "C4"), "")
+        qtbTotalUC.Text = If(fte > 0, Format(fteAmount / fte, "C4"), "")
         Dim working As Decimal = _AcctData.Result_GLAccount.Working
         qtbWorking.Text = Format(working, "C2")
         qtbAffectofChange.Text = Format(amount - working, "C2")

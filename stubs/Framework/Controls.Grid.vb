@@ -45,6 +45,12 @@ Namespace TELTANORSystem.GUI.Controls
             End Set
         End Property
 
+        ' Mono leaves the inherited row style without a font; the grid's own font is what it inherits.
+        Protected Overrides Sub OnRowPostPaint(ByVal e As DataGridViewRowPostPaintEventArgs)
+            If e.InheritedRowStyle.Font Is Nothing Then e.InheritedRowStyle.Font = If(DefaultCellStyle.Font, Font)
+            MyBase.OnRowPostPaint(e)
+        End Sub
+
         Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
             MyBase.OnHandleCreated(e)
             MyBase.AutoSizeColumnsMode = _autoSizeColumnsMode
