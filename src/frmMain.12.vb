@@ -141,7 +141,10 @@ Partial Public Class frmMain
             CloseProgress()
 
             ' With no budget lines, no audit id and no description, the account class is treated
-            ' as new, and with automatic update checked the screen goes straight into change mode.
+            ' as new (Search mode, in which Add opens it), and with automatic update checked the
+            ' screen goes straight into change mode.
+            _AcctMode = IIf(_AcctData.RecordCount < 1 And _AcctData.Result_Account.AuditId.Trim.Length < 1 And _AcctData.Result_Account.Desc.Trim.Length < 1, Program_Modes.Search, Program_Modes.Inspect)
+            SetMode_ToolBarandStatus()
             If _AcctData.RecordCount < 1 And _AcctData.Result_Account.AuditId.Trim.Length < 1 And _AcctData.Result_Account.Desc.Trim.Length < 1 Then
                 If AutoMaticUpdate.Checked Then cmdChange(True)
             ElseIf LastAcct <> qcbModel.Text.Substring(0, 2) & _AcctData.Result_Account.Acctclass Then

@@ -172,7 +172,7 @@ Partial Public Class frmMain
     Private Sub mnuShowStatus_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShowStatus.Click
         ShowStatus()
     End Sub
-    Private Sub MenuItemClicked_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmClear.Click, tsmDelete.Click, tsmSearch.Click, tsmChange.Click, tsmInspect.Click, tsmPrint.Click, tsmGridOutput.Click, tsmSave.Click, tsmImport.Click, AboutToolStripMenuItem.Click, tsmDeleteAll.Click, tsmCheck.Click, tsmUncheck.Click
+    Private Sub MenuItemClicked_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmClear.Click, tsmDelete.Click, tsmSearch.Click, tsmChange.Click, tsmInspect.Click, tsmPrint.Click, tsmGridOutput.Click, tsmSave.Click, tsmAdd.Click, tsmImport.Click, AboutToolStripMenuItem.Click, tsmDeleteAll.Click, tsmCheck.Click, tsmUncheck.Click
         ' Routing goes by sender.ToString, which for a menu item is its caption text, so renaming
         ' a caption changes which command cmdCentral receives.
         cmdCentral(sender.ToString)
@@ -217,6 +217,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub qgAcct_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles qgAcct.ColumnHeaderMouseClick
+        If qgAcct.Columns(e.ColumnIndex).Name = "gACAuditDateandTime" Then SortAuditDate()
     End Sub
     ''' <summary>
     ''' Sorts the account grid by audit date, reversing the current order on each call. ForceAsc

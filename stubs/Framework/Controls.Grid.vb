@@ -51,6 +51,27 @@ Namespace TELTANORSystem.GUI.Controls
             MyBase.OnRowPostPaint(e)
         End Sub
 
+        Private _addingNew As Boolean
+
+        ' Entering the row for new records adds the new item to the bound list before CellEnter, as
+        ' .NET does (Mono adds it only on the first edit), so the binding source's Current is it;
+        ' as in .NET, no further row for new records shows while CellEnter runs.
+        Protected Overrides Sub OnCellEnter(ByVal e As DataGridViewCellEventArgs)
+            If _addingNew Then Return
+            Dim bs = TryCast(DataSource, BindingSource)
+            If bs IsNot Nothing AndAlso e.RowIndex = bs.Count AndAlso e.RowIndex < Rows.Count AndAlso Rows(e.RowIndex).IsNewRow AndAlso bs.AllowNew AndAlso Not [ReadOnly] Then
+                _addingNew = True
+                bs.AddNew()
+                AllowUserToAddRows = False
+                CurrentCell = Rows(e.RowIndex).Cells(e.ColumnIndex)
+                _addingNew = False
+                MyBase.OnCellEnter(New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex))
+                AllowUserToAddRows = True
+                Return
+            End If
+            MyBase.OnCellEnter(e)
+        End Sub
+
         Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
             MyBase.OnHandleCreated(e)
             MyBase.AutoSizeColumnsMode = _autoSizeColumnsMode
