@@ -181,6 +181,7 @@ Partial Class frmMain
         Me.gACAuditDateandTime.MinimumWidth = 2
         Me.gACAuditDateandTime.Name = "gACAuditDateandTime"
         Me.gACAuditDateandTime.ReadOnly = True
+        Me.gACAuditDateandTime.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Programmatic
         Me.gACAuditDateandTime.ToolTipText = "Date the last time this detail line changed"
         Me.gACAuditDateandTime.Width = 76
         'gACSourceID

@@ -21,7 +21,7 @@ Partial Public Class frmMain
         qtbTotalAmount.Text = Format(amount, "C2")
         qtbTotalFTE.Text = Format(fte, "N4")
         qtbTotalUC.Text = If(fte > 0, Format(fteAmount / fte, "C4"), "")
-        Dim working As Decimal = _AcctData.Result_GLAccount.Working
+        Dim working As Decimal = If(_AcctData.Result_GLAccount Is Nothing, 0D, _AcctData.Result_GLAccount.Working)
         qtbWorking.Text = Format(working, "C2")
         qtbAffectofChange.Text = Format(amount - working, "C2")
     End Sub

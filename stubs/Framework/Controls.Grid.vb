@@ -72,6 +72,54 @@ Namespace TELTANORSystem.GUI.Controls
             MyBase.OnCellEnter(e)
         End Sub
 
+        ' .NET validates the text typed into a cell before converting it, and stores an emptied
+        ' number or date cell as the column's null value. Mono converts first (an empty or
+        ' non-numeric text is a data error and the cell cannot be left) and validates the
+        ' converted value after; here the typed text is validated first, and only once.
+        Private _validated As Boolean
+
+        Private Function ValidateTypedText() As Boolean
+            If Not IsCurrentCellInEditMode Then Return True
+            Dim cell = CurrentCell
+            Dim args = CType(Activator.CreateInstance(GetType(DataGridViewCellValidatingEventArgs), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public, Nothing, New Object() {cell.ColumnIndex, cell.RowIndex, cell.EditedFormattedValue}, Nothing), DataGridViewCellValidatingEventArgs)
+            MyBase.OnCellValidating(args)
+            If args.Cancel Then Return False
+            _validated = True
+            Dim view = TryCast(cell.OwningRow.DataBoundItem, DataRowView)
+            Dim name = cell.OwningColumn.DataPropertyName
+            If "".Equals(cell.EditedFormattedValue) AndAlso view IsNot Nothing AndAlso view.Row.Table.Columns.Contains(name) AndAlso view.Row.Table.Columns(name).DataType.IsValueType Then
+                CancelEdit()
+                cell.Value = cell.InheritedStyle.DataSourceNullValue
+            End If
+            Return True
+        End Function
+
+        Protected Overrides Sub OnCellValidating(ByVal e As DataGridViewCellValidatingEventArgs)
+            If _validated Then
+                _validated = False
+                Return
+            End If
+            MyBase.OnCellValidating(e)
+        End Sub
+
+        Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+            If Not ValidateTypedText() Then Return False
+            Try
+                Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+            Finally
+                _validated = False
+            End Try
+        End Function
+
+        Public Shadows Function EndEdit() As Boolean
+            If Not ValidateTypedText() Then Return False
+            Try
+                Return MyBase.EndEdit()
+            Finally
+                _validated = False
+            End Try
+        End Function
+
         Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
             MyBase.OnHandleCreated(e)
             MyBase.AutoSizeColumnsMode = _autoSizeColumnsMode
