@@ -64,8 +64,8 @@ Namespace TELTANORSystem.GUI.Controls
                 bs.AddNew()
                 AllowUserToAddRows = False
                 CurrentCell = Rows(e.RowIndex).Cells(e.ColumnIndex)
-                _addingNew = False
                 MyBase.OnCellEnter(New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex))
+                _addingNew = False
                 AllowUserToAddRows = True
                 Return
             End If
@@ -103,6 +103,7 @@ Namespace TELTANORSystem.GUI.Controls
         End Sub
 
         Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+            If _addingNew OrElse (columnIndex = CurrentCellAddress.X AndAlso rowIndex = CurrentCellAddress.Y) Then Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
             If Not ValidateTypedText() Then Return False
             Try
                 Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
@@ -119,6 +120,15 @@ Namespace TELTANORSystem.GUI.Controls
                 _validated = False
             End Try
         End Function
+
+        ' As .NET's grid does, an error in painting (a CellFormatting handler, say) ends this paint
+        ' quietly; Mono's grid would let it end the program.
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            Try
+                MyBase.OnPaint(e)
+            Catch ex As Exception When Not TypeOf ex Is OutOfMemoryException
+            End Try
+        End Sub
 
         Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
             MyBase.OnHandleCreated(e)
@@ -206,6 +216,29 @@ Namespace TELTANORSystem.GUI.Controls
 
         Public Sub RemoveRow(ByVal rowIndex As Integer)
             If rowIndex >= 0 AndAlso rowIndex < Rows.Count Then RemoveRow(Rows(rowIndex))
+        End Sub
+
+        Private _boundSource As BindingSource
+
+        ''' <summary>As on .NET, a row added to a bound binding source (AddNew) becomes its current
+        ''' item and shows once: Mono leaves the position where it was and shows a second row when the
+        ''' new row is committed.</summary>
+        Protected Overrides Sub OnDataSourceChanged(ByVal e As EventArgs)
+            If _boundSource IsNot Nothing Then RemoveHandler _boundSource.ListChanged, AddressOf BoundItemAdded
+            _boundSource = TryCast(DataSource, BindingSource)
+            If _boundSource IsNot Nothing Then AddHandler _boundSource.ListChanged, AddressOf BoundItemAdded
+            MyBase.OnDataSourceChanged(e)
+        End Sub
+
+        Private Sub BoundItemAdded(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs)
+            If _addingNew OrElse e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded OrElse e.NewIndex >= _boundSource.Count Then Return
+            Dim item = TryCast(_boundSource(e.NewIndex), DataRowView)
+            If item Is Nothing Then Return
+            If item.IsNew Then
+                _boundSource.Position = e.NewIndex
+            ElseIf Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow) > _boundSource.Count Then
+                _boundSource.ResetBindings(False)
+            End If
         End Sub
 
         ''' <summary>Writes the visible columns and rows, as shown, to a CSV file the user picks.</summary>
@@ -388,7 +421,8 @@ Namespace TELTANORSystem.GUI.Controls
         ''' Asks for a comma- or tab-delimited text file and reads it into ImportDataTable, one column
         ''' per import column: the file's fields fill the visible columns in order. Rows that break a
         ''' column rule are left out and listed to the user; with ImportBypassRowsWithDuplicateData a
-        ''' row repeating a no-duplicates value is left out quietly. True when rows were imported.
+        ''' row repeating a no-duplicates value is left out and counted. The rows stay new (unsaved
+        ''' changes). True when rows were imported.
         ''' </summary>
         Public Function ImportUserData() As Boolean
             If _defs.Length = 0 Then Return False
@@ -468,7 +502,6 @@ Namespace TELTANORSystem.GUI.Controls
                 MsgBox(report.ToString, MsgBoxStyle.Exclamation, "Import data")
             End If
             If table.Rows.Count = 0 Then Return False
-            table.AcceptChanges()
             _importSet = New DataSet("Import")
             _importSet.Tables.Add(table)
             Return True
