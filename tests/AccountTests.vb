@@ -13,12 +13,12 @@ Public Class AccountTests
     End Function
 
     ''' <summary>Types text into a cell of the account grid and leaves it for another cell of the row.</summary>
-    Private Shared Sub Type(ByVal p As ProgramHarness, ByVal row As Integer, ByVal col As String, ByVal text As String, Optional ByVal leaveTo As String = "gACDesc2")
+    Private Shared Sub Type(ByVal p As ProgramHarness, ByVal row As Integer, ByVal col As String, ByVal text As String)
         Dim g = p.Form.qgAcct
         g.CurrentCell = g.Rows(row).Cells(col)
         g.BeginEdit(True)
         g.EditingControl.Text = text
-        g.CurrentCell = g.Rows(row).Cells(leaveTo)
+        g.CurrentCell = g.Rows(row).Cells("gACDesc2")
         p.Pump()
     End Sub
 
