@@ -218,6 +218,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub qgAcct_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles qgAcct.ColumnHeaderMouseClick
+        If qgAcct.Columns(e.ColumnIndex).Name = "gACAuditDateandTime" Then SortAuditDate()
     End Sub
     ''' <summary>
     ''' Sorts the account grid by audit date, reversing the current order on each call. ForceAsc

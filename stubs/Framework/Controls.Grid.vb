@@ -51,6 +51,76 @@ Namespace TELTANORSystem.GUI.Controls
             MyBase.OnRowPostPaint(e)
         End Sub
 
+        Private _addingNew As Boolean
+
+        ' Entering the row for new records adds the new item to the bound list before CellEnter, as
+        ' .NET does (Mono adds it only on the first edit), so the binding source's Current is it;
+        ' as in .NET, no further row for new records shows while CellEnter runs.
+        Protected Overrides Sub OnCellEnter(ByVal e As DataGridViewCellEventArgs)
+            If _addingNew Then Return
+            Dim bs = TryCast(DataSource, BindingSource)
+            If bs IsNot Nothing AndAlso e.RowIndex = bs.Count AndAlso e.RowIndex < Rows.Count AndAlso Rows(e.RowIndex).IsNewRow AndAlso bs.AllowNew AndAlso Not [ReadOnly] Then
+                _addingNew = True
+                bs.AddNew()
+                AllowUserToAddRows = False
+                CurrentCell = Rows(e.RowIndex).Cells(e.ColumnIndex)
+                MyBase.OnCellEnter(New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex))
+                _addingNew = False
+                AllowUserToAddRows = True
+                Return
+            End If
+            MyBase.OnCellEnter(e)
+        End Sub
+
+        ' .NET validates the text typed into a cell before converting it, and stores an emptied
+        ' number or date cell as the column's null value. Mono converts first (an empty or
+        ' non-numeric text is a data error and the cell cannot be left) and validates the
+        ' converted value after; here the typed text is validated first, and only once.
+        Private _validated As Boolean
+
+        Private Function ValidateTypedText() As Boolean
+            If Not IsCurrentCellInEditMode Then Return True
+            Dim cell = CurrentCell
+            Dim args = CType(Activator.CreateInstance(GetType(DataGridViewCellValidatingEventArgs), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public, Nothing, New Object() {cell.ColumnIndex, cell.RowIndex, cell.EditedFormattedValue}, Nothing), DataGridViewCellValidatingEventArgs)
+            MyBase.OnCellValidating(args)
+            If args.Cancel Then Return False
+            _validated = True
+            Dim view = TryCast(cell.OwningRow.DataBoundItem, DataRowView)
+            Dim name = cell.OwningColumn.DataPropertyName
+            If "".Equals(cell.EditedFormattedValue) AndAlso view IsNot Nothing AndAlso view.Row.Table.Columns.Contains(name) AndAlso view.Row.Table.Columns(name).DataType.IsValueType Then
+                CancelEdit()
+                cell.Value = cell.InheritedStyle.DataSourceNullValue
+            End If
+            Return True
+        End Function
+
+        Protected Overrides Sub OnCellValidating(ByVal e As DataGridViewCellValidatingEventArgs)
+            If _validated Then
+                _validated = False
+                Return
+            End If
+            MyBase.OnCellValidating(e)
+        End Sub
+
+        Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+            If _addingNew OrElse (columnIndex = CurrentCellAddress.X AndAlso rowIndex = CurrentCellAddress.Y) Then Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+            If Not ValidateTypedText() Then Return False
+            Try
+                Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+            Finally
+                _validated = False
+            End Try
+        End Function
+
+        Public Shadows Function EndEdit() As Boolean
+            If Not ValidateTypedText() Then Return False
+            Try
+                Return MyBase.EndEdit()
+            Finally
+                _validated = False
+            End Try
+        End Function
+
         ' As .NET's grid does, an error in painting (a CellFormatting handler, say) ends this paint
         ' quietly; Mono's grid would let it end the program.
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
@@ -161,7 +231,7 @@ Namespace TELTANORSystem.GUI.Controls
         End Sub
 
         Private Sub BoundItemAdded(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs)
-            If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded OrElse e.NewIndex >= _boundSource.Count Then Return
+            If _addingNew OrElse e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded OrElse e.NewIndex >= _boundSource.Count Then Return
             Dim item = TryCast(_boundSource(e.NewIndex), DataRowView)
             If item Is Nothing Then Return
             If item.IsNew Then
