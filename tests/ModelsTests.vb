@@ -4,8 +4,8 @@ Imports DALRANO
 Public Class ModelsTests
 
     ''' <summary>Shows the Models tab and chooses the year, which lists that year's models.</summary>
-    Private Shared Function Open(Optional ByVal user As String = "BUDGET", Optional ByVal prepare As Action(Of String) = Nothing, Optional ByVal year As String = "2025") As ProgramHarness
-        Dim p As New ProgramHarness(user, prepare)
+    Private Shared Function Open(Optional ByVal prepare As Action(Of String) = Nothing, Optional ByVal year As String = "2025") As ProgramHarness
+        Dim p As New ProgramHarness(, prepare)
         p.Form.TabcApp.SelectedTab = p.Form.tabpModel
         p.Form.qcbYear.SelectedIndex = p.Form.qcbYear.Items.IndexOf(year)
         p.Pump()
