@@ -130,9 +130,7 @@ Partial Public Class frmMain
         qcbBAMax.SelectedIndex = qcbBAMax.Items.IndexOf("1000")
 
         ApplyDistrictYearRules(TabcApp.SelectedTab)
-        _CurrentDistrict = ReturnGLDSYSDistrictMF(qcbDistrict.Text, Mid(qcbYear.Text, 3, 2))
-        SetupFieldNamesandAccounts(True)
-        GetLatestModelInfo(False)
+        ReadDistrictYear()
         Dim district As String = qcbDistrict.Text & qcbYear.Text
 
         ApplySettings()
@@ -161,15 +159,20 @@ Partial Public Class frmMain
         ReturnYears(qcbYear, yearRule, code, qcbYear.Text)
     End Sub
 
+    ''' <summary>The district record, field names, account controls and models of the chosen district and year.</summary>
+    Private Sub ReadDistrictYear()
+        _CurrentDistrict = ReturnGLDSYSDistrictMF(qcbDistrict.Text, Mid(qcbYear.Text, 3, 2))
+        SetupFieldNamesandAccounts(True)
+        GetLatestModelInfo(False)
+    End Sub
+
     ''' <summary>
     ''' A new district or year: the district record, field names, account controls and models are
     ''' read for it, and what the tabs had loaded for the old one is cleared.
     ''' </summary>
     Private Sub DistrictYearChanged()
         If _InitialDIYearSetup Or Not _ReadyToProcessData Then Exit Sub
-        _CurrentDistrict = ReturnGLDSYSDistrictMF(qcbDistrict.Text, Mid(qcbYear.Text, 3, 2))
-        SetupFieldNamesandAccounts(True)
-        GetLatestModelInfo(False)
+        ReadDistrictYear()
 
         _BenefitAcctclassToColumnReady = False
         _BenefitObjectToRowReady = False

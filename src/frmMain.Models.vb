@@ -47,8 +47,7 @@ Partial Public Class frmMain
         If qcbModel.SelectedIndex < 0 AndAlso qcbModel.Items.Count > 0 Then qcbModel.SelectedIndex = 0
         _Force_TextChange = False
 
-        ' The action number is typed only when the model's district does not number actions.
-        qtbActionNumber.Editable = qcbCreateBudgetAction.Checked And Not _ModelMaintData.BudgetActionAutoNumber
+        SetActionNumberEditable()
         If _ModelMaintData.BudgetActionAutoNumber Then qtbActionNumber.Text = "**AUTO**"
         SetMode_ToolBarandStatus()
     End Sub

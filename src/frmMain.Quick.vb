@@ -83,6 +83,10 @@ Partial Public Class frmMain
     ''' itself; ticking "create a budget action" opens the box for it.
     ''' </summary>
     Private Sub qcbCreateBudgetAction_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles qcbCreateBudgetAction.CheckedChanged
+        SetActionNumberEditable()
+    End Sub
+
+    Private Sub SetActionNumberEditable()
         qtbActionNumber.Editable = qcbCreateBudgetAction.Checked And Not _ModelMaintData.BudgetActionAutoNumber
     End Sub
 
