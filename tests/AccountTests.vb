@@ -50,6 +50,21 @@ Public Class AccountTests
     End Sub
 
     <Fact>
+    Public Sub ASearchWithFewerLinesMovesTheCurrentLineIntoTheNewOnes()
+        Using p = Open("TCHHIGH")
+            Dim g = p.Form.qgAcct
+            g.CurrentCell = g.Rows(1).Cells("gACDesc")
+            p.Form.qacAccount.Text = "10-110-200-0001"
+            p.Click(p.Form.tsmSearch)
+            Assert.Equal(0, g.CurrentCell.RowIndex)
+            Assert.Equal("Base Teacher benefits elementa", Cell(p, 0, "gACDesc").Trim)
+            p.Form.qacAccount.Text = "10-270-300-0000"
+            p.Click(p.Form.tsmSearch)
+            Assert.Equal(0, g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub UnknownAccountShowsTheServerMessageAndAddSavesIt()
         Using p = Open("10-270-300-0000")
             Dim f = p.Form

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports DALRANO
 
 ''' <summary>The Budget Action tab: search, open one, enter a new action with lines, save.</summary>
@@ -16,13 +15,6 @@ Public Class BudgetActionTests
     Private Shared Function Numbers(ByVal g As DataGridView) As String()
         Return g.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("gBASearchNumber").Value)).ToArray
     End Function
-
-    ''' <summary>A user's double click on a cell: the first click makes it current.</summary>
-    Private Shared Sub DoubleClick(ByVal p As ProgramHarness, ByVal g As DataGridView, ByVal row As Integer, ByVal col As String)
-        g.CurrentCell = g.Rows(row).Cells(col)
-        GetType(DataGridView).GetMethod("OnCellContentDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New DataGridViewCellEventArgs(g.Columns(col).Index, row)})
-        ProgramHarness.Pump()
-    End Sub
 
     Private Shared Sub NewAction(ByVal p As ProgramHarness)
         p.Form.TabcApp.SelectedTab = p.Form.tabpBudgetAction
@@ -64,7 +56,7 @@ Public Class BudgetActionTests
     Public Sub OpeningAResultShowsTheActionOnTheEntryTab()
         Using p As New ProgramHarness
             Dim g = Search(p)
-            DoubleClick(p, g, 2, "gBASearchDesc")
+            ProgramHarness.DoubleClickCell(g, 2, "gBASearchDesc")
             Assert.Equal("tabpBudgetActionEntry", p.Form.TabcBudgetAction.SelectedTab.Name)
             Assert.Equal("000001", p.Form.qtbBANo.Text)
             Assert.Equal("Initial staffing adjustments", p.Form.qtbBAMainDesc.Text.Trim)
@@ -214,15 +206,15 @@ Public Class BudgetActionTests
     <Fact>
     Public Sub ChangeInspectAndDoubleClickOnALineOpensItsAccount()
         Using p As New ProgramHarness
-            DoubleClick(p, Search(p), 2, "gBASearchNumber")
+            ProgramHarness.DoubleClickCell(Search(p), 2, "gBASearchNumber")
             p.Click(p.Form.tsmChange)
             Assert.Equal("Change", p.Form._SSManager.DataAccessModePanel.Text)
-            DoubleClick(p, p.Form.qgBudgetAction, 0, "gBAAcct")
+            ProgramHarness.DoubleClickCell(p.Form.qgBudgetAction, 0, "gBAAcct")
             Assert.EndsWith("Switch to Account Maintenance", Assert.Single(p.Messages))
             p.Answers.Enqueue(DialogResult.No)
             p.Click(p.Form.tsmInspect)
             Assert.Equal("Inspect", p.Form._SSManager.DataAccessModePanel.Text)
-            DoubleClick(p, p.Form.qgBudgetAction, 0, "gBAAcct")
+            ProgramHarness.DoubleClickCell(p.Form.qgBudgetAction, 0, "gBAAcct")
             Assert.Same(p.Form.tabpAcct, p.Form.TabcApp.SelectedTab)
             Assert.Equal("10-110-100-0001", p.Form.qacAccount.FormattedText)
             Assert.True(p.Form.qgAcct.RowCount > 0)

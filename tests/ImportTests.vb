@@ -22,13 +22,6 @@ Public Class ImportTests
         p.Click(p.Form.tsmChange)
     End Sub
 
-    ''' <summary>A double click on the account cell of the given row.</summary>
-    Private Shared Sub DoubleClickAccount(ByVal p As ProgramHarness, ByVal row As Integer)
-        p.Form.qgImport.CurrentCell = p.Form.qgImport.Rows(row).Cells("gImpAcctclass")
-        GetType(DataGridView).GetMethod("OnCellContentDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p.Form.qgImport, {New DataGridViewCellEventArgs(p.Form.qgImport.CurrentCell.ColumnIndex, row)})
-        p.Pump()
-    End Sub
-
     Private Shared Function Cells(ByVal p As ProgramHarness, ByVal column As String) As String()
         Return p.Form.qgImport.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells(column).Value)).ToArray
     End Function
@@ -94,7 +87,7 @@ Public Class ImportTests
             Assert.Contains(lines, Function(l) l.StartsWith("012600102703000000") AndAlso l.Contains("250.50") AndAlso l.Contains("New routes"))
 
             ' Double-clicking an imported account opens it on Account Maintenance.
-            DoubleClickAccount(p, 1)
+            ProgramHarness.DoubleClickCell(p.Form.qgImport, 1, "gImpAcctclass")
             Assert.Same(p.Form.tabpAcct, p.Form.TabcApp.SelectedTab)
             Assert.Equal("10-270-300-0000", p.Form.qacAccount.FormattedText)
             Assert.Contains(p.Form.qgAcct.Rows.Cast(Of DataGridViewRow), Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) Convert.ToString(c.Value) = "New routes"))
@@ -131,11 +124,21 @@ Public Class ImportTests
     End Sub
 
     <Fact>
+    Public Sub ASecondImportWithFewerRowsReplacesTheFirst()
+        Using p As New ProgramHarness()
+            ImportFile(p, "Allowed", "10-110-100-0001,100", "10-110-100-0002,200", "10-110-200-0001,300", "10-110-200-0002,400", "10-110-400-0001,500", "10-110-400-0002,600")
+            p.Form.qgImport.CurrentCell = p.Form.qgImport.Rows(4).Cells("gImpAcctclass")
+            ImportFile(p, "Allowed", "10-110-100-0001,10", "10-110-100-0002,20")
+            Assert.Equal({"101101000001", "101101000002"}, Cells(p, "gImpAcctclass"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub DoubleClickIsRefusedUntilTheImportIsSavedOrAbandoned()
         Using p As New ProgramHarness()
             ImportFile(p, "Allowed", "10-110-100-0001,1000,2")
             p.Click(p.Form.tsmChange)
-            DoubleClickAccount(p, 0)
+            ProgramHarness.DoubleClickCell(p.Form.qgImport, 0, "gImpAcctclass")
             Assert.StartsWith("Please save or cancel changes before", p.Messages.Single)
             Assert.Same(p.Form.tabpImport, p.Form.TabcApp.SelectedTab)
         End Using

@@ -96,6 +96,17 @@ Public NotInheritable Class ProgramHarness
         Next
     End Sub
 
+    ''' <summary>A user's double-click on a cell: the window messages of two clicks, as Mono's grid gets them.</summary>
+    Public Shared Sub DoubleClickCell(ByVal g As DataGridView, ByVal row As Integer, ByVal col As String)
+        Dim r = g.GetCellDisplayRectangle(g.Columns(col).Index, row, False)
+        Dim at As New IntPtr((r.Y + r.Height \ 2) << 16 Or (r.X + r.Width \ 2))
+        Dim wndProc = GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each msg In {&H201, &H202, &H203, &H202} ' button down, up, double-click, up
+            wndProc.Invoke(g, {Message.Create(g.Handle, msg, New IntPtr(1), at)})
+        Next
+        Pump()
+    End Sub
+
     Public Sub Click(ByVal item As ToolStripItem)
         item.PerformClick()
         Pump()

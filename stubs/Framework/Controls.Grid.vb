@@ -224,10 +224,24 @@ Namespace TELTANORSystem.GUI.Controls
         ''' item and shows once: Mono leaves the position where it was and shows a second row when the
         ''' new row is committed.</summary>
         Protected Overrides Sub OnDataSourceChanged(ByVal e As EventArgs)
-            If _boundSource IsNot Nothing Then RemoveHandler _boundSource.ListChanged, AddressOf BoundItemAdded
+            If _boundSource IsNot Nothing Then
+                RemoveHandler _boundSource.ListChanged, AddressOf BoundItemAdded
+                RemoveHandler _boundSource.CurrencyManager.MetaDataChanged, AddressOf BoundListReplaced
+            End If
             _boundSource = TryCast(DataSource, BindingSource)
-            If _boundSource IsNot Nothing Then AddHandler _boundSource.ListChanged, AddressOf BoundItemAdded
+            If _boundSource IsNot Nothing Then
+                AddHandler _boundSource.ListChanged, AddressOf BoundItemAdded
+                AddHandler _boundSource.CurrencyManager.MetaDataChanged, AddressOf BoundListReplaced
+            End If
             MyBase.OnDataSourceChanged(e)
+        End Sub
+
+        ' A binding source given a new list tells of its new columns first, and Mono's grid rebuilds
+        ' its rows then, at the position kept from the old list; past the new list's end, the move
+        ' of the current cell ends the program. As on .NET, the position moves into the new list first.
+        Private Sub BoundListReplaced(ByVal sender As Object, ByVal e As EventArgs)
+            Dim manager = _boundSource.CurrencyManager
+            If manager.Position >= manager.Count Then manager.Refresh()
         End Sub
 
         Private Sub BoundItemAdded(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs)
@@ -269,6 +283,12 @@ Namespace TELTANORSystem.GUI.Controls
                 CurrentCell.Value = CurrentCell.ParseFormattedValue(CurrentCell.EditedFormattedValue, CurrentCell.InheritedStyle, Nothing, Nothing)
             End If
             MyBase.OnCellValidated(e)
+        End Sub
+
+        ' Mono's grid never raises CellContentDoubleClick; a double-click on a cell raises it, as on .NET.
+        Protected Overrides Sub OnCellMouseDoubleClick(ByVal e As DataGridViewCellMouseEventArgs)
+            MyBase.OnCellMouseDoubleClick(e)
+            If e.Button = MouseButtons.Left AndAlso e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then OnCellContentDoubleClick(New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex))
         End Sub
 
         ''' <summary>Writes the visible columns and rows, as shown, to a CSV file the user picks.</summary>
