@@ -5,9 +5,17 @@
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>A toolbar button runs the command its caption names, as the menu items do.</summary>
-    Private Sub tsMain_ItemClicked(ByVal sender As Object, ByVal e As ToolStripItemClickedEventArgs) Handles tsMain.ItemClicked
-        cmdCentral(e.ClickedItem.Text)
+    ''' <summary>
+    ''' A toolbar button runs the command its caption names, as the menu items do, on the toolbar or
+    ''' in its overflow (whose ItemClicked Mono raises instead of the toolbar's): each button's Click.
+    ''' </summary>
+    Private Sub HookToolbarButtons(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        For Each item As ToolStripItem In tsMain.Items
+            AddHandler item.Click, Sub(b, a)
+                                       tsMain.OverflowButton.HideDropDown() ' closed first, as a menu is
+                                       cmdCentral(DirectCast(b, ToolStripItem).Text)
+                                   End Sub
+        Next
     End Sub
 
     ''' <summary>A toolbar button whose image is blank shows its caption instead.</summary>

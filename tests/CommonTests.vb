@@ -6,11 +6,11 @@ Imports TELTANORSystem.GUI.Controls
 ''' <summary>The window's common commands: toolbar, keys, tab change, grid output, print, about, status, reports menu, settings, exit.</summary>
 Public Class CommonTests
 
-    ''' <summary>A mouse click on a toolbar button, as the toolbar receives it.</summary>
+    ''' <summary>A mouse click on a toolbar button, as the toolbar (or its overflow, where the button sits there) receives it.</summary>
     Private Shared Sub ClickToolbar(ByVal item As ToolStripItem)
         Dim e As New MouseEventArgs(MouseButtons.Left, 1, item.Bounds.X + 3, item.Bounds.Y + 3, 0)
         For Each name In {"OnMouseMove", "OnMouseDown", "OnMouseUp"}
-            GetType(ToolStrip).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(item.Owner, {e})
+            GetType(ToolStrip).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(item.GetCurrentParent, {e})
         Next
         ProgramHarness.Pump()
     End Sub
@@ -92,12 +92,17 @@ Public Class CommonTests
     End Sub
 
     <Fact>
-    Public Sub PrintScreenWritesTheWindowImageAndSaysItWasRouted()
+    Public Sub PrintScreenFromTheToolbarOverflowWritesThePictureOfTheWindowOnceAndSaysItWasRouted()
         Using p As New ProgramHarness()
-            p.Click(p.Form.tsmPrint)
+            Assert.True(p.Form.tsbPrint.IsOnOverflow)
+            p.Form.tsMain.OverflowButton.ShowDropDown()
+            ProgramHarness.Pump()
+            ClickToolbar(p.Form.tsbPrint)
             Dim png = Assert.Single(Directory.GetFiles(Path.Combine(p.DataFolder, "print"), "*.png"))
-            Using img = Image.FromFile(png)
-                Assert.Equal(p.Form.Width, img.Width)
+            Using img As New Bitmap(png)
+                ' The menus, toolbar, tabs and text in their colours, not one plain background.
+                Dim colours = (From x In Enumerable.Range(0, img.Width \ 4), y In Enumerable.Range(0, img.Height \ 4) Select img.GetPixel(x * 4, y * 4)).Distinct.Count
+                Assert.True(colours > 20, colours & " colours")
             End Using
             Assert.Equal("Screen print has been routed to local printer", p.Form._SSManager.MessagePanel.Text)
         End Using

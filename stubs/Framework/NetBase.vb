@@ -316,8 +316,13 @@ Namespace TELTANORSystem.TELTANORNetBase
             Dim folder = Path.Combine(StandInServer.DataFolder, "print")
             Directory.CreateDirectory(folder)
             LastPrintFile = Path.Combine(folder, frm.Name & "-" & Now.ToString("yyyyMMddHHmmssfff") & ".png")
-            Using bmp As New Bitmap(frm.Width, frm.Height)
-                frm.DrawToBitmap(bmp, New Rectangle(0, 0, frm.Width, frm.Height))
+            ' The window as it is on the screen, once painted (Mono's DrawToBitmap paints only the background).
+            frm.Refresh()
+            Application.DoEvents()
+            Dim client = frm.RectangleToScreen(frm.ClientRectangle)
+            Dim area = Rectangle.Intersect(client, Screen.FromControl(frm).Bounds)
+            Using bmp As New Bitmap(client.Width, client.Height), g = Graphics.FromImage(bmp)
+                g.CopyFromScreen(area.Location, area.Location - CType(client.Location, Size), area.Size)
                 bmp.Save(LastPrintFile, Imaging.ImageFormat.Png)
             End Using
         End Sub
