@@ -74,6 +74,28 @@ Public Class CommonTests
     End Sub
 
     <Fact>
+    Public Sub EachTabShowsItsOwnStatusTextAgainAndARefusedChangeKeepsIt()
+        Using p As New ProgramHarness()
+            p.Form.TeltanorAccountClass0.Text = "99-???-???-????"
+            p.Click(p.Form.tsmSearch)
+            p.Form.TabcApp.SelectedTab = p.Form.tabpModel
+            ProgramHarness.Pump()
+            Assert.Equal("", p.Form._SSManager.MessagePanel.Text)
+            p.Click(p.Form.tsmChange)
+            p.Form.DisplayStatus("Models being changed")
+            p.Form.TabcApp.SelectedTab = p.Form.tabpQuick
+            ProgramHarness.Pump()
+            Assert.Same(p.Form.tabpModel, p.Form.TabcApp.SelectedTab)
+            Assert.Equal("Models being changed", p.Form._SSManager.MessagePanel.Text)
+            p.Answers.Enqueue(DialogResult.No) ' abandon the changes
+            p.Click(p.Form.tsmInspect)
+            p.Form.TabcApp.SelectedTab = p.Form.tabpQuick
+            ProgramHarness.Pump()
+            Assert.Equal("No Accounts found", p.Form._SSManager.MessagePanel.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub GridOutputWritesTheVisibleGridToTheChosenFile()
         Using p As New ProgramHarness()
             Dim file = Path.Combine(p.DataFolder, "models.csv")
