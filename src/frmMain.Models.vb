@@ -67,6 +67,7 @@ Partial Public Class frmMain
     Private Sub rbFilter_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbFilterBudget.CheckedChanged, rbFilterActuals.CheckedChanged
         If Not CType(sender, RadioButton).Checked OrElse _InitialDIYearSetup Then Exit Sub
         GetLatestModelInfo(True)
+        qcbModel_SelectedIndexChanged(qcbModel, EventArgs.Empty) ' what was loaded goes, as on a change of model
     End Sub
 
 End Class

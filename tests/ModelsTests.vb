@@ -48,7 +48,7 @@ Public Class ModelsTests
     End Sub
 
     <Fact>
-    Public Sub ChangingTheYearClearsTheLinesQuickEntryHadLoaded()
+    Public Sub ChangingTheYearOrTheModelTypeClearsTheLinesQuickEntryHadLoaded()
         Using p As New ProgramHarness
             p.Form.tabcBudgets.SelectedTab = p.Form.tabpFilter
             p.Pump()
@@ -58,6 +58,15 @@ Public Class ModelsTests
             p.Pump()
             Assert.False(p.Form.qgQuick.Visible)
             Assert.Equal("0", p.Form.qtbLines.Text)
+            p.Form.tabcBudgets.SelectedTab = p.Form.tabpFilter
+            p.Pump()
+            p.Click(p.Form.tsmSearch)
+            Assert.Equal("16", p.Form.qtbLines.Text)
+            p.Form.rbFilterActuals.Checked = True
+            p.Pump()
+            Assert.Equal("00 Actuals", p.Form.qcbModel.Text)
+            Assert.Equal("0", p.Form.qtbLines.Text)
+            Assert.False(p.Form.qgQuick.Visible Or p.Form.tsmChange.Enabled)
         End Using
     End Sub
 
