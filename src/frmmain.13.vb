@@ -365,7 +365,7 @@ Partial Public Class frmMain
         Dim YearToUse As String
 
         If SaveLastDIYRMDL.Checked = True Then
-            DistToUse = QSSXDSProxy.SettingValue("GENERAL", "LastDistrict", qcbDistrict.SelectedIndex.ToString)
+            DistToUse = QSSXDSProxy.SettingValue("GENERAL", "LastDistrict", qcbDistrict.Text)
             ' Any restored district that differs from the user's default district raises the
             ' warning shown below.
             If DistToUse <> TELTANORClass.UserDiNo Then DistWarn = True
@@ -383,7 +383,7 @@ Partial Public Class frmMain
         Next
 
         If SaveLastDIYRMDL.Checked = True Then
-            YearToUse = QSSXDSProxy.SettingValue("GENERAL", "LastYear", qcbYear.SelectedIndex.ToString)
+            YearToUse = QSSXDSProxy.SettingValue("GENERAL", "LastYear", qcbYear.Text)
             ' Only the last two characters of the saved year are compared with the user's year.
             ' For example, "2024" becomes "24", and "5" is padded to "05".
             If YearToUse.PadLeft(2, "0"c).Substring(YearToUse.PadLeft(2, "0"c).Length - 2, 2) <> TELTANORClass.UserYear Then DistWarn = True
@@ -420,7 +420,7 @@ Partial Public Class frmMain
         ' The model is restored only when the last-values option is checked, and it never raises a
         ' warning.
         If SaveLastDIYRMDL.Checked = True Then
-            YearToUse = QSSXDSProxy.SettingValue("GENERAL", "LastModel", qcbModel.SelectedIndex.ToString)
+            YearToUse = QSSXDSProxy.SettingValue("GENERAL", "LastModel", qcbModel.Text)
             For i = 0 To qcbModel.ListCount - 1
                 If qcbModel.List(i) = YearToUse Then
                     qcbModel.SelectedIndex = i

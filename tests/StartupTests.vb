@@ -17,6 +17,16 @@ Public Class StartupTests
     End Sub
 
     <Fact>
+    Public Sub OnlyASavedDistrictOrYearOtherThanTheUsersOwnIsWarnedOf()
+        Using p As New ProgramHarness("NOBODY")
+            Assert.DoesNotContain(p.Messages, Function(m) m.StartsWith("Warning"))
+        End Using
+        Using p As New ProgramHarness("BUDGET", Sub(dir) File.WriteAllText(Path.Combine(dir, "settings.txt"), File.ReadAllText(Path.Combine(dir, "settings.txt")).Replace("LASTDISTRICT                  01", "LASTDISTRICT                  02")))
+            Assert.Contains(p.Messages, Function(m) m.StartsWith("Warning: Current District(02)/Year(2026) setting different than your default District(01)/Year(2026)"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub RefusedTabsAreMarkedNotAvailableAndClosed()
         Using p As New ProgramHarness("CLERK")
             For Each name In {"tabpModel", "tabpImport", "tabpbenefitMapping", "tabpBudgetAction"}
