@@ -140,10 +140,10 @@ Partial Public Class frmMain
             ShowAcctSearchResults()
             CloseProgress()
 
-            ' With no budget lines, no audit id and no description, the account class is treated
-            ' as new (Search mode, in which Add opens it), and with automatic update checked the
-            ' screen goes straight into change mode.
-            _AcctMode = IIf(_AcctData.RecordCount < 1 And _AcctData.Result_Account.AuditId.Trim.Length < 1 And _AcctData.Result_Account.Desc.Trim.Length < 1, Program_Modes.Search, Program_Modes.Inspect)
+            ' With no budget lines, no audit id and no description, an account class in the GL
+            ' chart is treated as new (Search mode, in which Add opens it), and with automatic
+            ' update checked the screen goes straight into change mode.
+            _AcctMode = IIf(Not _AcctData.Have_Account_Error And _AcctData.RecordCount < 1 And _AcctData.Result_Account.AuditId.Trim.Length < 1 And _AcctData.Result_Account.Desc.Trim.Length < 1, Program_Modes.Search, Program_Modes.Inspect)
             SetMode_ToolBarandStatus()
             If _AcctData.RecordCount < 1 And _AcctData.Result_Account.AuditId.Trim.Length < 1 And _AcctData.Result_Account.Desc.Trim.Length < 1 Then
                 If AutoMaticUpdate.Checked Then cmdChange(True)

@@ -99,7 +99,10 @@ Partial Public Class frmMain
                                     End If
                                 End If
                         End Select
+                        ' The totals follow the stored amount and FTE (Mono validates the cell
+                        ' before this event, not after).
                         qgAcct.EndEdit()
+                        ShowTotals()
                     End If
                 End If
             End If

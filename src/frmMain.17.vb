@@ -32,6 +32,8 @@ Partial Public Class frmMain
                 ' The unit cost dialog opens only for open rows, and never in Inspect mode.
                 If e.ColumnIndex = qgAcct.Columns("gACUCButton").Index And qgAcct.Rows(e.RowIndex).Cells("gACStatus").Value.ToString = "Open" Then
                     frmUnitCost.ShowDialog()
+                    ' Without a window manager Mono gives the keys back to no control after a dialog.
+                    qgAcct.Focus()
                     ' A zero total leaves the row as it was. Otherwise the original amount and FTE
                     ' are set to 0, and the new and current values take the unit cost results.
                     If UnitCost_Total <> 0 Then
@@ -72,6 +74,7 @@ Partial Public Class frmMain
                     ' still points at the row the dialog was opened for.
                     e.SuppressKeyPress = True
                     frmUnitCost.ShowDialog()
+                    qgAcct.Focus()
                     If UnitCost_Total <> 0 Then
                         qgAcct.Rows(qgAcct.RowIndex).Cells(qgAcct.Columns("gACAmountOriginal").Index).Value = 0
                         qgAcct.Rows(qgAcct.RowIndex).Cells(qgAcct.Columns("gACAmountNew").Index).Value = UnitCost_Total

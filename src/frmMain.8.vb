@@ -332,6 +332,7 @@ Partial Public Class frmMain
                 ' Status defaults to the first list entry.
                 qcbAcctStatus.SelectedIndex = 0
                 qgAcct.Enabled = True
+                qgAcct.Editable = True
                 Exit Sub
             Case Else
         End Select

@@ -521,6 +521,8 @@ Partial Public Class frmMain
 
                 ' A caller that has just run InvokeAcctSearch passes True to skip a second search.
                 If Not InvokedFromInvokeAcctSearch Then InvokeAcctSearch()
+                ' An account class outside the GL chart is not opened for change (nor for Add there).
+                If _AcctData.Have_Account_Error Then Exit Sub
                 Me._AcctMode = Program_Modes.Change
                 Call SetMode_ToolBarandStatus()
                 qacAccount.Editable = False

@@ -95,7 +95,7 @@ Partial Public Class frmMain
         tsbSearch.Enabled = canSearch : tsmSearch.Enabled = canSearch
         tsbSave.Enabled = canSave : tsmSave.Enabled = canSave
         tsbChange.Enabled = canChange : tsmChange.Enabled = canChange
-        tsbInspect.Enabled = Not inspect : tsmInspect.Enabled = Not inspect
+        tsbInspect.Enabled = mode <> Program_Modes.Inspect : tsmInspect.Enabled = tsbInspect.Enabled
         tsbAdd.Enabled = canAdd : tsmAdd.Enabled = canAdd
         tsbDelete.Enabled = canDelete : tsmDelete.Enabled = canDelete
         tsbDeleteAll.Enabled = canDeleteAll : tsmDeleteAll.Enabled = canDeleteAll

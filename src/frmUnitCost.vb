@@ -26,14 +26,14 @@ Public Class frmUnitCost
         UnitCost_UC = CDec(qtbUnitCost.Text)
         UnitCost_FTE = CDec(qtbFTE.Text)
         UnitCost_Total = CDec(qtbTotal.Text)
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub qcbCancel_Click(sender As Object, e As EventArgs) Handles qcbCancel.Click
         UnitCost_UC = 0
         UnitCost_FTE = 0
         UnitCost_Total = 0
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub qtbFTE_LostFocus(sender As Object, e As EventArgs) Handles qtbFTE.LostFocus

@@ -58,7 +58,6 @@ Public Class AccountTests
             Assert.True(f.qtbAcctDesc.Editable)
             f.qtbAcctDesc.Text = "Transportation"
             f.qtbAcctPseudo.Text = "BUS"
-            p.Click(f.tsmAdd)
             Type(p, 0, "gACAmount", "1200")
             Type(p, 0, "gACDesc", "Routes")
             p.Click(f.tsmSave)
@@ -74,6 +73,7 @@ Public Class AccountTests
             Dim f = p.Form
             p.Click(f.tsmChange)
             Type(p, 2, "gACAmount", "500")
+            Assert.Equal(Format(30500D, "C2"), f.qtbTotalAmount.Text)
             Assert.Equal("3", Cell(p, 2, "gACLine"))
             Assert.Equal("Open", Cell(p, 2, "gACStatus"))
             Assert.Equal("GUIBDE", Cell(p, 2, "gACSourceID"))
@@ -86,7 +86,7 @@ Public Class AccountTests
     End Sub
 
     <Fact>
-    Public Sub UnitCostSaveSetsTheLineAndCancelChangesNothing()
+    Public Sub UnitCostSaveSetsTheLineAndCancelChangesNothingAndBothGiveTheWindowBack()
         Using p = Open("10-110-100-0002")
             Dim f = p.Form
             p.Click(f.tsmChange)
@@ -103,7 +103,7 @@ Public Class AccountTests
         End Using
     End Sub
 
-    ''' <summary>Clicks the UC button of a row; once the dialog shows, use drives it.</summary>
+    ''' <summary>Clicks the UC button of a row; once the dialog shows, use drives it. The window then takes clicks and keys again.</summary>
     Private Shared Sub ClickUnitCost(ByVal p As ProgramHarness, ByVal row As Integer, ByVal use As Action(Of frmUnitCost))
         Dim g = p.Form.qgAcct
         Dim col = g.Columns("gACUCButton").Index
@@ -114,6 +114,8 @@ Public Class AccountTests
         GetType(DataGridView).GetMethod("OnCellMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New DataGridViewCellMouseEventArgs(col, row, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
         RemoveHandler uc.VisibleChanged, shown
         p.Pump()
+        Assert.True(p.Form.Enabled)
+        Assert.True(g.Focused)
     End Sub
 
     ''' <summary>Types into a box of the dialog and leaves it.</summary>
@@ -198,10 +200,30 @@ Public Class AccountTests
     End Sub
 
     <Fact>
-    Public Sub AnAccountInNeitherTableShowsTheServerErrorAndNoLines()
+    Public Sub AnAccountInNeitherTableShowsTheServerErrorAndCannotBeAddedOrChanged()
         Using p = Open("99-999-999-9999")
-            Assert.Contains("not in the GL chart", p.Form._SSManager.MessagePanel.Text)
-            Assert.False(p.Form.qgAcct.Visible)
+            Dim f = p.Form
+            Assert.Contains("not in the GL chart", f._SSManager.MessagePanel.Text)
+            Assert.False(f.qgAcct.Visible)
+            Assert.False(f.tsmAdd.Enabled)
+            p.Click(f.tsmChange)
+            Assert.False(f.tsmAdd.Enabled)
+            Assert.False(f.tsmSave.Enabled)
+            f.TabcApp.SelectedTab = f.tabpModel
+            Assert.Same(f.tabpModel, f.TabcApp.SelectedTab)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AfterSearchingAnAccountNotOnFileInspectLetsTheUserLeaveTheTab()
+        Using p = Open("10-270-300-0000")
+            Dim f = p.Form
+            f.TabcApp.SelectedTab = f.tabpModel
+            Assert.Same(f.tabpAcct, f.TabcApp.SelectedTab)
+            Assert.True(f.tsmInspect.Enabled)
+            p.Click(f.tsmInspect)
+            f.TabcApp.SelectedTab = f.tabpModel
+            Assert.Same(f.tabpModel, f.TabcApp.SelectedTab)
         End Using
     End Sub
 

@@ -85,10 +85,10 @@ Public NotInheritable Class ProgramHarness
         Next
     End Sub
 
-    ''' <summary>Any dialog other than the main window: its text is recorded and it is answered from the queue (OK/Yes when empty).</summary>
+    ''' <summary>Any dialog showing other than the main window (a hidden one waits for nothing): its text is recorded and it is answered from the queue (OK/Yes when empty).</summary>
     Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            If f Is Form OrElse Not f.Modal Then Continue For
+            If f Is Form OrElse Not f.Modal OrElse Not f.Visible Then Continue For
             ' Mono's message box draws its text itself and keeps it in a private field.
             Dim text = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             Messages.Add(If(text IsNot Nothing, CStr(text.GetValue(f)) & " ", "") & String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)) & " " & f.Text)
