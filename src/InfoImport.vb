@@ -414,6 +414,8 @@ Public Class InfoImport
         'records
         Dim iSize As Integer = 286
         Dim strRecords() As String = EntryPoint._SocketCallBack.Records
+        _Import_Errors = 0
+        _Import_Warnings = 0
         ' No cached reply records means the server returned no messages. The grid must still be
         ' made visible again before exiting, since it was hidden above.
         If strRecords(0) Is Nothing Then
@@ -436,9 +438,6 @@ Public Class InfoImport
         ' The key is set only after sending, so Rows.Find can match the 6-character index at the
         ' start of each reply record. Replies whose index matches no row are skipped.
         dtImport.PrimaryKey = {dtImport.Columns("gImpIdx")}
-
-        _Import_Errors = 0
-        _Import_Warnings = 0
 
         For iLoop As Integer = 0 To UBound(strSplitRecords)
             If strSplitRecords(iLoop).Trim.Length > 0 Then

@@ -102,7 +102,7 @@ Public Class ImportTests
     End Sub
 
     <Fact>
-    Public Sub CheckMarksErrorsAndWarningsAndStaysInCheckMode()
+    Public Sub CheckMarksErrorsAndWarningsAndStaysInCheckModeThenACleanCheckCountsNone()
         ' Account 10-110-100-0002 is locked in this copy of the data.
         Dim lockOne = Sub(folder As String)
                           Dim f = Path.Combine(folder, "accounts.txt")
@@ -116,6 +116,12 @@ Public Class ImportTests
             Assert.Empty(p.Messages)
             Assert.Equal("Check", p.Form._SSManager.DataAccessModePanel.Text)
             Assert.False(p.Form.tsmSave.Enabled)
+            ' A file of accounts already on file then checks clean: no counts are left from before.
+            p.Click(p.Form.tsmInspect)
+            ImportFile(p, "Allowed", "10-110-100-0001,1,0", "10-110-400-0001,1,0")
+            CheckData(p)
+            Assert.Equal({"", ""}, Cells(p, "gImpStatusDescription"))
+            Assert.Equal("Check complete...   OK Check Account data with server - ", p.Messages.Last)
         End Using
     End Sub
 
