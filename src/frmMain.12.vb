@@ -447,6 +447,8 @@ Partial Public Class frmMain
                     DT.Rows(x)("gObjDesc") = ""
                 End If
             Next
+            ' The descriptions are shown, not changed: the rows stay as the search gave them.
+            DT.AcceptChanges()
         Catch ex As Exception
 
         End Try

@@ -157,6 +157,18 @@ Public Class BenefitTests
     End Sub
 
     <Fact>
+    Public Sub AmountToRowDescriptionsAreNoChangeToAskAboutOrAbandon()
+        Using p = Open("tabpBenefitAmountToRow")
+            p.Click(p.Form.tsmChange)
+            p.Answers.Enqueue(DialogResult.No) ' abandon, were it asked
+            p.Click(p.Form.tsmInspect)
+            Assert.Empty(p.Messages)
+            Assert.Equal("Inspect", p.Form._SSManager.DataAccessModePanel.Text)
+            Assert.Equal("Retirement / 00000999 / 00000210", Cell(p.Form.qgBenefitAmountToRow, 0, "gObjDesc"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub EnteringTheTabSearchesTheAmountToRowSubTabShowing()
         Using p = Open("tabpBenefitAmountToRow")
             p.Form.TabcApp.SelectedTab = p.Form.tabpQuick
