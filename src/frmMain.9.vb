@@ -284,11 +284,19 @@ Partial Public Class frmMain
                 DataSetForceChangedRowsToUpdate(_QuickData.SearchDataAsDataset)
                 If _QuickData.SearchDataAsDataset.HasChanges Then
                     If MsgBox("Click 'Yes' to return and save changes or 'No' to abandon changes?", MsgBoxStyle.YesNo, "Save Changes?") = MsgBoxResult.Yes Then Exit Sub
+                    qgQuick.CancelEdit()
                     qgQuick.EndEdit()
                     _QuickData.SearchDataAsDataset.RejectChanges()
                     qgQuick.Refresh()
 
                 End If
+                ' A refused entry goes too, with the error marks and totals of what was abandoned.
+                qgQuick.CancelEdit()
+                For Each row As DataGridViewRow In qgQuick.Rows
+                    row.ErrorText = ""
+                Next
+                qgQuick.Invalidate()
+                ShowQuickTotals()
 
                 tabpFilter.Enabled = True
 
