@@ -81,8 +81,9 @@ Namespace TELTANORSystem.TELTANORNetBase
         Public Shared Sub ShowProgress(ByVal title As String, ByVal message As String, ByVal percent As Integer,
                                        ByVal topMost As Boolean, ByVal showCancel As Boolean, ByVal delay As Integer)
             If _progress Is Nothing OrElse _progress.IsDisposed Then
+                ' Disabled, it never takes the focus: keys such as F3 (cancel a search) stay with the window at work.
                 _progress = New Form With {.FormBorderStyle = FormBorderStyle.FixedToolWindow, .Size = New Size(420, 90),
-                                           .StartPosition = FormStartPosition.CenterScreen, .ShowInTaskbar = False}
+                                           .StartPosition = FormStartPosition.CenterScreen, .ShowInTaskbar = False, .Enabled = False}
                 _progress.Controls.Add(New Label With {.Dock = DockStyle.Fill, .Name = "msg"})
                 _progress.Show()
             End If
@@ -93,7 +94,7 @@ Namespace TELTANORSystem.TELTANORNetBase
 
         Public Shared Sub CloseProgress()
             If _progress IsNot Nothing Then
-                _progress.Close()
+                _progress.Dispose() ' Mono closes no disabled form
                 _progress = Nothing
             End If
         End Sub
