@@ -173,7 +173,18 @@ Namespace TELTANORSystem.StandIn
             Dim key As String = Cmd.Cmd & "/" & Cmd.ComCat
             _server.Held.Remove(key)
             If records.Count <= 100 Then Complete("03", "", records) : Return
-            CheckCancel(counts)
+            ' A server asks once it has read past the first 100; here that reading takes a second,
+            ' in which the user can cancel the search.
+            If Context Is Nothing Then
+                CheckCancel(counts)
+            Else
+                Dim reading As New System.Windows.Forms.Timer With {.Interval = 1000}
+                AddHandler reading.Tick, Sub()
+                                             reading.Dispose()
+                                             CheckCancel(counts)
+                                         End Sub
+                reading.Start()
+            End If
             _server.Held(key) = Sub(answer, stopNow) Call New Reply(_server, Cmd, answer.Context).Complete("03", "", If(stopNow, records.GetRange(0, 100), records))
         End Sub
 
