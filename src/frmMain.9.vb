@@ -290,7 +290,7 @@ Partial Public Class frmMain
                     qgQuick.Refresh()
 
                 End If
-                ' A refused entry goes too, with the error marks and totals of what was abandoned.
+                ' A refused entry goes too; the error marks go, and the totals are those of the restored values.
                 qgQuick.CancelEdit()
                 For Each row As DataGridViewRow In qgQuick.Rows
                     row.ErrorText = ""
