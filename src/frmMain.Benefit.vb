@@ -31,23 +31,21 @@ Partial Public Class frmMain
 
     Private Sub ShowBenefitObjectToRowSearchResults()
         _BenefitObjectToRowReady = True
-        BenefitObjectToRowSource.DataSource = _BenefitObjectToRowData.SearchDataAsDataset
-        BenefitObjectToRowSource.DataMember = "BenefitObjectToRow"
-        qgBenefitObjectToRow.DataSource = BenefitObjectToRowSource
-        qgBenefitObjectToRow.Visible = True
-        qgBenefitObjectToRow.Editable = False
-        tsbChange.Enabled = GlobalWriteAccess
-        tsmChange.Enabled = tsbChange.Enabled
-        CloseProgress()
+        ShowBenefitMap(BenefitObjectToRowSource, _BenefitObjectToRowData.SearchDataAsDataset, "BenefitObjectToRow", qgBenefitObjectToRow)
     End Sub
 
     Private Sub ShowBenefitAcctclassToColumnSearchResults()
         _BenefitAcctclassToColumnReady = True
-        BenefitAcctclassToColumnSource.DataSource = _BenefitAcctclassToColumnData.SearchDataAsDataset
-        BenefitAcctclassToColumnSource.DataMember = "BenefitAcctclassToColumn"
-        qgBenefitAcctclassToColumn.DataSource = BenefitAcctclassToColumnSource
-        qgBenefitAcctclassToColumn.Visible = True
-        qgBenefitAcctclassToColumn.Editable = False
+        ShowBenefitMap(BenefitAcctclassToColumnSource, _BenefitAcctclassToColumnData.SearchDataAsDataset, "BenefitAcctclassToColumn", qgBenefitAcctclassToColumn)
+    End Sub
+
+    ''' <summary>Binds a map's grid to its table, read-only until Change, which the user's write access allows.</summary>
+    Private Sub ShowBenefitMap(ByVal source As BindingSource, ByVal data As DataSet, ByVal table As String, ByVal grid As TELTANORSystem.GUI.Controls.TELTANORGridNET)
+        source.DataSource = data
+        source.DataMember = table
+        grid.DataSource = source
+        grid.Visible = True
+        grid.Editable = False
         tsbChange.Enabled = GlobalWriteAccess
         tsmChange.Enabled = tsbChange.Enabled
         CloseProgress()
