@@ -21,6 +21,8 @@ Partial Public Class frmMain
             e.Cancel = True
             Exit Sub
         End If
+        'Clear the messages at the bottom of the screen when leaving a tab.
+        EntryPoint._mainForm.DisplayStatus("") 'this clears the statustool strip messages.
         ' Every exception in this block is swallowed. The tab change then goes ahead with whatever
         ' steps completed before the failure.
         Try
@@ -60,10 +62,10 @@ Partial Public Class frmMain
 
             End Select
 
-            ' While Selecting runs, SelectedIndex already points at e.TabPage, so lastTab names the
-            ' tab being left. This block works on the outgoing tab, and the next block handles the
-            ' incoming one.
-            Select Case TabcApp.TabPages(lastTab).Name
+            ' While Selecting runs, SelectedIndex already points at e.TabPage. So this block sets up
+            ' the tab being entered (its grid header, and the district and year lists by its own
+            ' security entry), and the next block restores its status and searches.
+            Select Case TabcApp.TabPages(TabcApp.SelectedIndex).Name
                 Case "tabpBudgetAction"
                     If Not TeltanorAccountClass0.AcctTitle Is Nothing Then
                         qgBudgetAction.Columns("gBAAcct").HeaderText = TeltanorAccountClass0.AcctTitle.ToString()
@@ -110,8 +112,6 @@ Partial Public Class frmMain
                     ' which is harmless here because both are constants.
                     ReturnYears(qcbYear, IIf(EntryPoint._SecuritySettings("BDE011").Substring(2, 1).ToString() = "L", "C", "A"), "BDE011", qcbYear.Text)
             End Select
-            'Clear the messages at the bottom of the screen when leaving a tab, once the tab's own are kept.
-            EntryPoint._mainForm.DisplayStatus("") 'this clears the statustool strip messages.
 
             Select Case e.TabPage.Name
                 Case "tabpBudgetAction"

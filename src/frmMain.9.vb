@@ -149,6 +149,7 @@ Partial Public Class frmMain
                         qgAcct.EndEdit()
                         _AcctData.SearchBudgetDataAsDataset.RejectChanges()
                         qgAcct.Refresh()
+                        ShowTotals()
                         ' After rejecting, the header fields are reloaded from Result_Account so
                         ' they match the restored grid.
                         qtbAcctDesc.Text = _AcctData.Result_Account.Desc

@@ -185,11 +185,16 @@ Public Class AccountTests
         Using p = Open("10-110-100-0002")
             Dim f = p.Form
             p.Click(f.tsmChange)
+            Dim total = f.qtbTotalAmount.Text
+            Dim affect = f.qtbAffectofChange.Text
             Type(p, 0, "gACAmount", "100")
+            Assert.NotEqual(total, f.qtbTotalAmount.Text)
             p.Answers.Enqueue(DialogResult.No)
             p.Click(f.tsmInspect)
             Assert.Contains(p.Messages, Function(m) m.Contains("Save Changes?"))
             Assert.Equal("28500.00", Cell(p, 0, "gACAmountNew"))
+            Assert.Equal(total, f.qtbTotalAmount.Text)
+            Assert.Equal(affect, f.qtbAffectofChange.Text)
             Assert.False(f.qgAcct.Editable)
             Assert.True(f.tsmSearch.Enabled)
         End Using

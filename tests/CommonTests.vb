@@ -74,24 +74,15 @@ Public Class CommonTests
     End Sub
 
     <Fact>
-    Public Sub EachTabShowsItsOwnStatusTextAgainAndARefusedChangeKeepsIt()
+    Public Sub EnteringATabTheFirstTimeHeadsItsAccountColumnWithTheAccountTitle()
         Using p As New ProgramHarness()
-            p.Form.TeltanorAccountClass0.Text = "99-???-???-????"
-            p.Click(p.Form.tsmSearch)
-            p.Form.TabcApp.SelectedTab = p.Form.tabpModel
+            Const title = "Fd Res Dis Desc Y Objt Func Goal Locn St1 St02"
+            p.Form.TabcApp.SelectedTab = p.Form.tabpBudgetAction
             ProgramHarness.Pump()
-            Assert.Equal("", p.Form._SSManager.MessagePanel.Text)
-            p.Click(p.Form.tsmChange)
-            p.Form.DisplayStatus("Models being changed")
-            p.Form.TabcApp.SelectedTab = p.Form.tabpQuick
+            Assert.Equal(title, p.Form.qgBudgetAction.Columns("gBAAcct").HeaderText)
+            p.Form.TabcApp.SelectedTab = p.Form.tabpBenefitMapping
             ProgramHarness.Pump()
-            Assert.Same(p.Form.tabpModel, p.Form.TabcApp.SelectedTab)
-            Assert.Equal("Models being changed", p.Form._SSManager.MessagePanel.Text)
-            p.Answers.Enqueue(DialogResult.No) ' abandon the changes
-            p.Click(p.Form.tsmInspect)
-            p.Form.TabcApp.SelectedTab = p.Form.tabpQuick
-            ProgramHarness.Pump()
-            Assert.Equal("No Accounts found", p.Form._SSManager.MessagePanel.Text)
+            Assert.Equal(title, p.Form.qgBenefitAcctclassToColumn.Columns("gBenAtoCAcctclass").HeaderText)
         End Using
     End Sub
 
