@@ -85,6 +85,13 @@ Namespace TELTANORSystem.GUI.Controls
             Bounds = b
         End Sub
 
+        ' Mono's grid places its scroll bars on layout only while they show, so a grid resized
+        ' while its tab page was hidden places them again when it shows.
+        Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
+            MyBase.OnVisibleChanged(e)
+            If Visible Then PerformLayout()
+        End Sub
+
         Private _addingNew As Boolean
 
         ' Entering the row for new records adds the new item to the bound list before CellEnter, as
