@@ -147,9 +147,13 @@ Public Class ModelsTests
     End Sub
 
     <Fact>
-    Public Sub InspectKeepsEditsWhenTheUserReturnsAndAbandonsThemOtherwise()
+    Public Sub InspectAsksOnlyAboutEditsKeepsThemWhenTheUserReturnsAndAbandonsThemOtherwise()
         Using p = Open()
             Dim f = p.Form
+            p.Click(f.tsmChange)
+            p.Click(f.tsmInspect)
+            Assert.Empty(p.Messages)
+            Assert.Equal("Inspect", f._SSManager.DataAccessModePanel.Text)
             p.Click(f.tsmChange)
             TypeDesc(p, 0, "Renamed")
             p.Answers.Enqueue(DialogResult.Yes)

@@ -79,6 +79,7 @@ Namespace TELTANORSystem.GUI.Controls
         Private _validated As Boolean
 
         Private Function ValidateTypedText() As Boolean
+            EndUntypedEdit()
             If Not IsCurrentCellInEditMode Then Return True
             Dim cell = CurrentCell
             Dim args = CType(Activator.CreateInstance(GetType(DataGridViewCellValidatingEventArgs), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public, Nothing, New Object() {cell.ColumnIndex, cell.RowIndex, cell.EditedFormattedValue}, Nothing), DataGridViewCellValidatingEventArgs)
@@ -259,12 +260,33 @@ Namespace TELTANORSystem.GUI.Controls
         ' the user cannot leave it. Before a click or a move key the empty entry is stored as the
         ' data source's null, as the grid does elsewhere.
         Private Sub StoreEmptyEdit()
-            If Not IsCurrentCellInEditMode OrElse Not "".Equals(CurrentCell.EditedFormattedValue) Then Return
+            If Not IsCurrentCellInEditMode OrElse EditUntyped() OrElse Not "".Equals(CurrentCell.EditedFormattedValue) Then Return
             CurrentCell.Value = CurrentCell.InheritedStyle.DataSourceNullValue
             CancelEdit()
         End Sub
 
+        ' As on .NET, a cell put into edit mode and left as it was stores nothing: Mono's commit
+        ' stores its value back all the same, and a row given even its own value counts as changed.
+        ' Its edit ends before the commit instead, and the grid keeps the focus the edit box had.
+        ' (Mono's edit boxes never mark the cell dirty, so the shown text tells whether it changed.)
+        Private Function EditUntyped() As Boolean
+            Return IsCurrentCellInEditMode AndAlso EditingControl IsNot Nothing AndAlso Equals(CurrentCell.EditedFormattedValue, CurrentCell.FormattedValue)
+        End Function
+
+        Private Sub EndUntypedEdit()
+            If Not EditUntyped() Then Return
+            Dim hadFocus = EditingControl.ContainsFocus
+            CancelEdit()
+            If hadFocus Then Focus()
+        End Sub
+
+        Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+            If EditUntyped() Then CancelEdit()
+            MyBase.OnLeave(e)
+        End Sub
+
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            EndUntypedEdit()
             StoreEmptyEdit()
             MyBase.OnMouseDown(e)
         End Sub
