@@ -51,40 +51,6 @@ Namespace TELTANORSystem.GUI.Controls
             MyBase.OnRowPostPaint(e)
         End Sub
 
-        ' Mono lays out only the controls that show, so a hidden grid keeps its size while its tab
-        ' page is resized, and the page's next ResumeLayout(False) (when it is selected) takes that
-        ' stale size for the grid's anchor distances: the grid then runs under the controls below
-        ' it and past its page. While hidden, the grid is therefore placed by its anchors on each
-        ' layout of its parent, from the distances Mono keeps for it, as .NET places hidden controls.
-        Private Shared ReadOnly DistanceRight As Reflection.FieldInfo = GetType(Control).GetField("dist_right", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-        Private Shared ReadOnly DistanceBottom As Reflection.FieldInfo = GetType(Control).GetField("dist_bottom", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-        Private _hidden As Boolean
-
-        Protected Overrides Sub SetVisibleCore(ByVal value As Boolean)
-            _hidden = Not value
-            MyBase.SetVisibleCore(value)
-        End Sub
-
-        Protected Overrides Sub OnParentChanged(ByVal e As EventArgs)
-            MyBase.OnParentChanged(e)
-            If Parent IsNot Nothing Then AddHandler Parent.Layout, AddressOf LayoutWhileHidden
-        End Sub
-
-        Private Sub LayoutWhileHidden(ByVal sender As Object, ByVal e As LayoutEventArgs)
-            If Not _hidden OrElse DistanceRight Is Nothing OrElse sender IsNot Parent Then Return
-            Dim area = Parent.DisplayRectangle
-            Dim b = Bounds
-            If (Anchor And AnchorStyles.Right) <> 0 Then
-                Dim right = area.Right - CInt(DistanceRight.GetValue(Me))
-                If (Anchor And AnchorStyles.Left) <> 0 Then b.Width = Math.Max(0, right - b.X) Else b.X = right - b.Width
-            End If
-            If (Anchor And AnchorStyles.Bottom) <> 0 Then
-                Dim bottom = area.Bottom - CInt(DistanceBottom.GetValue(Me))
-                If (Anchor And AnchorStyles.Top) <> 0 Then b.Height = Math.Max(0, bottom - b.Y) Else b.Y = bottom - b.Height
-            End If
-            Bounds = b
-        End Sub
-
         ' Mono's grid places its scroll bars on layout only while they show, so a grid resized
         ' while its tab page was hidden places them again when it shows.
         Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)

@@ -381,4 +381,45 @@ Namespace TELTANORSystem.GUI.Controls
         End Sub
     End Class
 
+    ''' <summary>
+    ''' Mono lays out only the controls that show, so a hidden control keeps its size and place
+    ''' while its parent is resized, and the parent's next ResumeLayout(False) (a tab page does one
+    ''' when it is selected) takes those stale bounds for the control's anchor distances: shown
+    ''' later, it runs under the controls beside it or out of its parent. The hidden controls of the
+    ''' main form are therefore placed by their anchors on each layout of their parent, from the
+    ''' distances Mono keeps for them, as .NET places hidden controls.
+    ''' </summary>
+    Friend Module HiddenControlLayout
+        Private ReadOnly Shown As Reflection.FieldInfo = GetType(Control).GetField("is_visible", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Private ReadOnly DistanceRight As Reflection.FieldInfo = GetType(Control).GetField("dist_right", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Private ReadOnly DistanceBottom As Reflection.FieldInfo = GetType(Control).GetField("dist_bottom", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+
+        ''' <summary>Keeps the hidden controls of the container, and of each container in it, placed.</summary>
+        Sub Follow(ByVal container As Control)
+            If Shown Is Nothing OrElse DistanceRight Is Nothing Then Return
+            AddHandler container.Layout, AddressOf PlaceHiddenChildren
+            For Each child As Control In container.Controls
+                If child.HasChildren Then Follow(child)
+            Next
+        End Sub
+
+        Private Sub PlaceHiddenChildren(ByVal sender As Object, ByVal e As LayoutEventArgs)
+            Dim parent = DirectCast(sender, Control)
+            Dim area = parent.DisplayRectangle
+            For Each child As Control In parent.Controls
+                If CBool(Shown.GetValue(child)) OrElse child.Dock <> DockStyle.None Then Continue For
+                Dim b = child.Bounds
+                If (child.Anchor And AnchorStyles.Right) <> 0 Then
+                    Dim right = area.Right - CInt(DistanceRight.GetValue(child))
+                    If (child.Anchor And AnchorStyles.Left) <> 0 Then b.Width = Math.Max(0, right - b.X) Else b.X = right - b.Width
+                End If
+                If (child.Anchor And AnchorStyles.Bottom) <> 0 Then
+                    Dim bottom = area.Bottom - CInt(DistanceBottom.GetValue(child))
+                    If (child.Anchor And AnchorStyles.Top) <> 0 Then b.Height = Math.Max(0, bottom - b.Y) Else b.Y = bottom - b.Height
+                End If
+                If b <> child.Bounds Then child.Bounds = b
+            Next
+        End Sub
+    End Module
+
 End Namespace

@@ -124,6 +124,7 @@ Namespace TELTANORSystem.TELTANORNetBase
         Private Shared _user As String()
 
         Public Shared Sub RegisterMainForm(ByVal frm As Form)
+            GUI.Controls.HiddenControlLayout.Follow(frm)
         End Sub
 
         ''' <summary>A new start signs the user on again from the data folder.</summary>
