@@ -46,7 +46,7 @@ Partial Public Class frmMain
         Next
     End Sub
 
-    ''' <summary>The new tab's district and year rules apply; TabcApp_Selecting applied the old tab's.</summary>
+    ''' <summary>The new tab's district and year rules apply once the change has gone through, as TabcApp_Selecting applied them.</summary>
     Private Sub TabcApp_Selected(ByVal sender As Object, ByVal e As TabControlEventArgs) Handles TabcApp.Selected
         If e.TabPage IsNot Nothing AndAlso Not _InitialDIYearSetup Then ApplyDistrictYearRules(e.TabPage)
     End Sub

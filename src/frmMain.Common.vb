@@ -146,7 +146,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Fills the district and year lists with the rules of the given tab's security code (BDE003
     ''' on Models, BDE011 on Benefit Mapping, BDE001 elsewhere), as TabcApp_Selecting does for the
-    ''' tab being left.
+    ''' tab being entered.
     ''' </summary>
     Private Sub ApplyDistrictYearRules(ByVal page As TabPage)
         Dim code As String = "BDE001"

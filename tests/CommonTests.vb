@@ -7,7 +7,7 @@ Imports TELTANORSystem.GUI.Controls
 Public Class CommonTests
 
     ''' <summary>A mouse click on a toolbar button, as the toolbar (or its overflow, where the button sits there) receives it.</summary>
-    Private Shared Sub ClickToolbar(ByVal item As ToolStripItem)
+    Friend Shared Sub ClickToolbar(ByVal item As ToolStripItem)
         Dim e As New MouseEventArgs(MouseButtons.Left, 1, item.Bounds.X + 3, item.Bounds.Y + 3, 0)
         For Each name In {"OnMouseMove", "OnMouseDown", "OnMouseUp"}
             GetType(ToolStrip).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(item.GetCurrentParent, {e})

@@ -422,4 +422,26 @@ Namespace TELTANORSystem.GUI.Controls
         End Sub
     End Module
 
+    ''' <summary>
+    ''' When a tool strip's layout moves an item back from its overflow (a caption or the strip changed size),
+    ''' Mono hands the item to the strip and then lays out the overflow at once, while the
+    ''' overflow still lists the item: the item takes its old place in the overflow's list, at the
+    ''' strip's left end, over the place the strip had just given it. After a layout that brought an
+    ''' item back, the strip's layout engine therefore places the items once more, when no item
+    ''' changes hands (a PerformLayout from within the layout would only be kept pending).
+    ''' </summary>
+    Friend Module ToolStripOverflowLayout
+        ''' <summary>Keeps the items of the container's tool strips in their places.</summary>
+        Sub Follow(ByVal container As Control)
+            For Each strip As ToolStrip In container.Controls.OfType(Of ToolStrip)()
+                Dim onOverflow As New List(Of ToolStripItem)
+                AddHandler strip.LayoutCompleted, Sub()
+                                                      Dim cameBack As Boolean = onOverflow.Any(Function(i) Not i.IsOnOverflow)
+                                                      onOverflow = strip.Items.Cast(Of ToolStripItem).Where(Function(i) i.IsOnOverflow).ToList
+                                                      If cameBack Then strip.LayoutEngine.Layout(strip, New LayoutEventArgs(strip, "Items"))
+                                                  End Sub
+            Next
+        End Sub
+    End Module
+
 End Namespace

@@ -125,6 +125,7 @@ Namespace TELTANORSystem.TELTANORNetBase
 
         Public Shared Sub RegisterMainForm(ByVal frm As Form)
             GUI.Controls.HiddenControlLayout.Follow(frm)
+            GUI.Controls.ToolStripOverflowLayout.Follow(frm)
         End Sub
 
         ''' <summary>A new start signs the user on again from the data folder.</summary>
