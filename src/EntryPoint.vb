@@ -269,6 +269,8 @@ Module EntryPoint
             _mainForm.TabcApp.TabPages("tabpModel").Text = _mainForm.TabcApp.TabPages("tabpModel").Text & " - N/A"
             _mainForm.TabcApp.TabPages("tabpImport").Text = _mainForm.TabcApp.TabPages("tabpImport").Text & " - N/A"
             _mainForm.TabcApp.TabPages("tabpbenefitMapping").Text = _mainForm.TabcApp.TabPages("tabpbenefitMapping").Text & " - N/A"
+            _mainForm.gbAction.Enabled = False
+            _mainForm.TabcApp.TabPages("tabpBudgetAction").Text = _mainForm.TabcApp.TabPages("tabpBudgetAction").Text & " - N/A"
 
         End If
 
