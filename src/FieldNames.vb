@@ -79,6 +79,7 @@ Public Class FieldNames
 
 
         RemoveHandler _SocketCallBack.NotifyReceiveComplete, AddressOf ProcessFieldNamesearch
+        RemoveHandler _SocketCallBack.NotifyServerTimeout, AddressOf HandleTimeout
         ' Processing is flagged before searching is cleared, so the waiting loops in Search never
         ' see both flags false while this record is still unparsed.
         _IsProcessing = True
