@@ -101,6 +101,7 @@ Public Class InfoBenefitAmountToRow
         'clean up  & disconnect the socket
         Try
             RemoveHandler EntryPoint._SocketCallBack.NotifyReceiveComplete, AddressOf Me.ProcessBenefitAmountToRowSearch
+            RemoveHandler EntryPoint._SocketCallBack.NotifyReceiveComplete, AddressOf Me.BenefitAmountToRowUpdateDone
         Catch e As Exception
         End Try
 
@@ -111,8 +112,9 @@ Public Class InfoBenefitAmountToRow
 
         'Reset the processing flag
         _IsSearching = False
+        _IsUpdating = False
         _IsProcessing = False
-        ' Only the search flags are reset here.
+        ' The search and update flags are reset here.
         EntryPoint._mainForm.DisplayStatus("Server timed out")
     End Sub
 
@@ -234,6 +236,7 @@ Public Class InfoBenefitAmountToRow
         ' UPDTE:
         '-------------------------------------------------------------------------
         RemoveHandler EntryPoint._SocketCallBack.NotifyReceiveComplete, AddressOf Me.BenefitAmountToRowUpdateDone
+        RemoveHandler EntryPoint._SocketCallBack.NotifyServerTimeout, AddressOf Me.HandleTimeout
         _IsProcessing = True
         ' Clearing this flag releases the wait loop in UpdateData.
         _IsUpdating = False
@@ -293,10 +296,10 @@ Public Class InfoBenefitAmountToRow
             Dim foundone As Boolean = False
             TestData = New BenefitAmountToRowSearchData("dummy")
             If Not splitrecs Is Nothing Then
-                ' A record that fails to parse or has a non-numeric row number ends the scan for
-                ' this slot without error. The slot keeps whatever was set before the failure.
-                Try
-                    For scanctr As Integer = 0 To UBound(splitrecs)
+                ' A record that fails to parse or has a non-numeric row number is skipped
+                ' without error.
+                For scanctr As Integer = 0 To UBound(splitrecs)
+                    Try
                         TestData.BenefitAmountToRow = _SearchData(ctr).BenefitAmountToRow.FromString(splitrecs(scanctr).ToString, EntryPoint._MySocketProxy.ServerDataType)
                         ' Matches a record to slot ctr by its row number, so "01" lands in slot 0.
                         ' Every record is scanned, so a later duplicate for the same row replaces
@@ -317,11 +320,10 @@ Public Class InfoBenefitAmountToRow
                             Next
                             foundone = True
                         End If
-                    Next
+                    Catch ex As Exception
 
-                Catch ex As Exception
-
-                End Try
+                    End Try
+                Next
             End If
             ' Rows the server did not return still get a blank entry, so the table always has
             ' exactly 90 rows.
@@ -482,9 +484,11 @@ Public Class InfoBenefitAmountToRow
         End Function
         Public Function CompareTo(ByVal other As BenefitAmountToRowSearchParms) As Integer Implements IComparable(Of BenefitAmountToRowSearchParms).CompareTo
             If Me.District = other.District And Me.Year = other.Year Then
-                Return True
+                Return 0
+            ElseIf Me.District <> other.District Then
+                Return StrComp(Me.District, other.District)
             Else
-                Return False
+                Return StrComp(Me.Year, other.Year)
             End If
 
         End Function
