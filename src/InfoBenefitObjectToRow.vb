@@ -81,6 +81,7 @@ Public Class InfoBenefitObjectToRow
         End Try
 
         _IsSearching = False
+        _IsUpdating = False
         _IsProcessing = False
 
         ' send back our response here
@@ -174,6 +175,7 @@ Public Class InfoBenefitObjectToRow
     Protected Friend Sub BenefitObjectToRowUpdateDone(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
         'removing handler
         RemoveHandler EntryPoint._SocketCallBack.NotifyReceiveComplete, AddressOf BenefitObjectToRowUpdateDone
+        RemoveHandler EntryPoint._SocketCallBack.NotifyServerTimeout, AddressOf HandleTimeout
         _IsProcessing = True
         _IsUpdating = False
         EntryPoint._mainForm.DisplayStatus("")
@@ -367,11 +369,11 @@ Public Class InfoBenefitObjectToRow
         End Function
 
         Public Function CompareTo(ByVal other As BenefitObjectToRowSearchParms) As Integer Implements System.IComparable(Of BenefitObjectToRowSearchParms).CompareTo
-            If Me.District = other.District And Me.Year = other.Year Then
-                Return -1
-            Else
-                Return 0
+            Dim result As Integer = String.Compare(Me.District, other.District)
+            If result = 0 Then
+                result = String.Compare(Me.Year, other.Year)
             End If
+            Return result
         End Function
     End Structure 'BenefitObjectToRowSearchParms
 
