@@ -6,7 +6,7 @@ Imports TELTANORSystem.Databases.GLDSYS
 Public Class InfoBudgetAction
     Private _Server_Error As String = ""
     ''' <summary>
-    ''' Starts True so both record counts read 0 until ProcessBudgetActionAllSearch or SetupNewAdd
+    ''' Starts True so both record counts read 0 until a search reply handler or SetupNewAdd
     ''' clears it. Clear sets it back to True.
     ''' </summary>
     Private _Have_BA_Error As Boolean = True
@@ -56,8 +56,7 @@ Public Class InfoBudgetAction
     End Property
     Public ReadOnly Property RecordCountOne() As Integer
         Get
-            ' ProcessBudgetActionOneSearch never clears the error flag, so this count reads 0
-            ' unless a search-all or SetupNewAdd came first.
+            ' This count reads 0 until a search reply or SetupNewAdd has cleared the error flag.
             If _Have_BA_Error Then
                 _RecordCountOne = 0
             End If
@@ -236,8 +235,8 @@ Public Class InfoBudgetAction
         EntryPoint._mainForm.DisplayStatus("Server timed out")
     End Sub
     ''' <summary>
-    ''' Also attached as the timeout handler by UpdateData. It detaches only the search-one
-    ''' handlers.
+    ''' Also attached as the timeout handler by UpdateData. It detaches the search-one handlers
+    ''' and UpdateDone, and clears the update flag.
     ''' </summary>
     Private Sub HandleBudgetActionOneTimeout(ByVal sender As Object)
         Try
@@ -245,9 +244,11 @@ Public Class InfoBudgetAction
             RemoveHandler EntryPoint._SocketCallBack.NotifyReceiveStatus, AddressOf Me.ProcessBudgetActionOneSearchStatus
             RemoveHandler EntryPoint._SocketCallBack.NotifyServerTimeout, AddressOf Me.HandleBudgetActionOneTimeout
             RemoveHandler EntryPoint._SocketCallBack.NotifyReceiveCheckCancel, AddressOf Me.ProcessQuickSearchCheckCancel
+            RemoveHandler EntryPoint._SocketCallBack.NotifyReceiveComplete, AddressOf Me.UpdateDone
         Catch e As Exception
 
         End Try
+        _IsUpdating = False
         _IsSearching = False
         _IsProcessing = False
         EntryPoint._mainForm.DisplayStatus("Server timed out")
@@ -348,6 +349,7 @@ Public Class InfoBudgetAction
     End Sub
     Protected Friend Sub UpdateDone(ByVal sender As Object, ByRef MH As TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
         RemoveHandler EntryPoint._SocketCallBack.NotifyReceiveComplete, AddressOf Me.UpdateDone
+        RemoveHandler EntryPoint._SocketCallBack.NotifyServerTimeout, AddressOf Me.HandleBudgetActionOneTimeout
         ' _IsProcessing is set before _IsUpdating is cleared, so a waiter always sees one of the
         ' two flags True until this handler finishes.
         _IsProcessing = True
@@ -570,6 +572,7 @@ Public Class InfoBudgetAction
         EntryPoint._mainForm.DisplayStatus("")
         TELTANORNetBase.TELTANORGlobal.ShowProgress(TELTANORNetBase.TELTANORGlobal.ApplicationFriendlyName, "Done processing Accounts" & modMain.ShowStopWatch(modMain.myStopWatch, 4), 76, True, False, 0)
         _IsProcessing = False
+        _Have_BA_Error = False
     End Sub
     ''' <summary>
     ''' Prepares an empty "BudgetActionOne" table for entering new lines, and clears the error flag
