@@ -244,7 +244,7 @@ Public Class InfoQuick
         ' matched.
         If _RecordCount = Val(_mainForm.qcbMaxLines.Text) And AccumWarned = False Then
             MsgBox("Note: There are more Accounts to return than the Maximum Accounts to Return filter setting of " & _mainForm.qcbMaxLines.Text & " will allow. Not all accounts will be present in the list." & vbCrLf & vbCrLf & "To make sure you see all accounts either increase the Maximum Accounts to return setting or be more selective with the Account and Field filters to reduce the number of accounts", MsgBoxStyle.Exclamation, "Not all Accounts will be displayed")
-
+            AccumWarned = True
         End If
         For i As Integer = 0 To UBound(AllDataSplit)
             ' Progress is shown every 100 records, and DoEvents keeps the form responsive during
@@ -369,9 +369,9 @@ Public Class InfoQuick
                     DR.Item("QEDesc") = _SearchData(i).Desc
                     DR.Item("QEDesc2") = ""
                     DR.Item("QEDelete") = "false"
+                    DT.Rows.Add(DR)
                 Catch
                 End Try
-                DT.Rows.Add(DR)
             Next
 
             ' Accepting here makes every loaded row Unchanged, which is what UpdateData tests to
@@ -575,6 +575,7 @@ Public Class InfoQuick
 
     Protected Friend Sub QuickUpdateDone(ByVal sender As Object, ByRef MH As MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As ServerRequestStatus)
         RemoveHandler _SocketCallBack.NotifyReceiveComplete, AddressOf QuickUpdateDone
+        RemoveHandler _SocketCallBack.NotifyServerTimeout, AddressOf HandleTimeout
         _IsProcessing = True
         _IsUpdating = False
         '        Positions 01-02 = 0901
