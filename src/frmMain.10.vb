@@ -255,11 +255,11 @@ Partial Public Class frmMain
 
         Dim SearchParms As InfoImport.ImportSearchParms
         SearchParms.District = qcbDistrict.Text
-        SearchParms.Model = qcbModel.Text.Substring(0, 2)
-        ' Substring(2, 2) takes the same characters as Mid(.., 3, 2) elsewhere, e.g. "2024" gives
-        ' "24". Substring throws if Year has fewer than 4 characters or Model fewer than 2, where
+        SearchParms.Model = Mid(qcbModel.Text, 1, 2)
+        ' Mid(.., 3, 2) takes the same characters as elsewhere, e.g. "2024" gives
+        ' "24". If Year has fewer than 4 characters or Model fewer than 2,
         ' Mid returns what is there.
-        SearchParms.Year = qcbYear.Text.Substring(2, 2)
+        SearchParms.Year = Mid(qcbYear.Text, 3, 2)
         _ImportData.SearchParms = SearchParms
         _ImportData.ImportGrid = qgImport
         _ImportData.CheckData(EntryPoint._MySocketProxy)
