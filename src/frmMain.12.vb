@@ -173,14 +173,14 @@ Partial Public Class frmMain
                     If qgAcct.Rows(i2).IsNewRow = False Then
                         stat = qgAcct.Rows(i2).Cells(qgAcct.Columns("gACStatus").Index).Value.ToString
                         Dim newstat As String = "Open"
-                        If qcbAcctStatus.SelectedIndex > -1 Then
-                            newstat = qcbAcctStatus.Items(qcbAcctStatus.SelectedIndex).ToString
+                        If _AcctData.Result_Account.Status1 = "L" Then
+                            newstat = "Locked"
+                        ElseIf _AcctData.Result_Account.Status1 = "C" Then
+                            newstat = "Closed"
                         End If
 
-                        ' Lines lock when either their own status or the account status in the
-                        ' combo is Closed or Locked. The combo is only reloaded from this result
-                        ' further down, so here it still holds the status shown before this
-                        ' search.
+                        ' Lines lock when either their own status or the account status of this
+                        ' result is Closed or Locked.
                         If stat = "Closed" Or stat = "Locked" Or newstat = "Closed" Or newstat = "Locked" Then
                             qgAcct.Rows(i2).Cells(qgAcct.Columns("gACAmount").Index).ReadOnly = True
                             qgAcct.Rows(i2).Cells(qgAcct.Columns("gACAmountMode").Index).ReadOnly = True
