@@ -268,10 +268,10 @@ Partial Public Class frmMain
             ' "Closed" and "Locked" exactly, where CellValidating uses Contains.
             For nx As Integer = 0 To qgAcct.RowCount - 1
                 If Not qgAcct.Rows(nx).IsNewRow Then
-                    ' This needs a status value on every row and a selected account status.
-                    ' Nothing or index -1 throws here, since there is no Try.
+                    ' This needs a status value on every row. A row without one throws here, since
+                    ' there is no Try.
                     Dim datagridvalue As String = qgAcct.Rows(nx).Cells(qgAcct.Columns("gACStatus").Index).Value.ToString
-                    Dim acctvalue As String = qcbAcctStatus.Items(qcbAcctStatus.SelectedIndex).ToString
+                    Dim acctvalue As String = strValue
                     If datagridvalue = "Closed" Or datagridvalue = "Locked" Or acctvalue = "Closed" Or acctvalue = "Locked" Then
                         qgAcct.Rows(nx).Cells(qgAcct.Columns("gACAmount").Index).ReadOnly = True
                         qgAcct.Rows(nx).Cells(qgAcct.Columns("gACAmountMode").Index).ReadOnly = True
