@@ -160,9 +160,9 @@ Partial Public Class frmMain
     Private Sub RangeBoxKeyPress(sender As Object, e As KeyPressEventArgs) Handles qtbFrom0.KeyPress, qtbFrom1.KeyPress, qtbFrom2.KeyPress, qtbFrom3.KeyPress, qtbFrom4.KeyPress, qtbFrom5.KeyPress, qtbFrom6.KeyPress, qtbFrom7.KeyPress, qtbFrom8.KeyPress,
            qtbFrom9.KeyPress, qtbFrom10.KeyPress, qtbFrom11.KeyPress, qtbTo0.KeyPress, qtbTo1.KeyPress, qtbTo2.KeyPress, qtbTo3.KeyPress, qtbTo4.KeyPress, qtbTo5.KeyPress, qtbTo6.KeyPress, qtbTo7.KeyPress, qtbTo8.KeyPress, qtbTo9.KeyPress, qtbTo10.KeyPress,
            qtbTo11.KeyPress
-        ' Only ASCII letters and digits are accepted; setting Handled swallows any other key.
+        ' Only ASCII letters, digits and backspace are accepted; setting Handled swallows any other key.
         ' Lower case is allowed because the text is uppercased when the box loses focus.
-        If "ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789".IndexOf(e.KeyChar) = -1 Then e.Handled = True
+        If e.KeyChar <> ControlChars.Back AndAlso "ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789".IndexOf(e.KeyChar) = -1 Then e.Handled = True
     End Sub
 
     Private Sub ShowProgramsSecurityToolStripMenuItem_Click(sender As Object, e As EventArgs)
@@ -183,9 +183,10 @@ Partial Public Class frmMain
 
         ' Only a single standard notch up or down is handled; any other delta leaves the handler
         ' without scrolling. With row 10 on top and 3 lines per notch, a notch up shows row 7.
+        If qgQuick.RowCount = 0 Then Exit Sub
         Select Case e.Delta
             Case SystemInformation.MouseWheelScrollDelta * -1
-                qgQuick.FirstDisplayedScrollingRowIndex = thisFDSRI + scrollLines
+                qgQuick.FirstDisplayedScrollingRowIndex = Math.Min(qgQuick.RowCount - 1, thisFDSRI + scrollLines)
             Case SystemInformation.MouseWheelScrollDelta
                 ' Scrolling up is clamped so the first displayed row never goes below 0.
                 qgQuick.FirstDisplayedScrollingRowIndex = Math.Max(0, thisFDSRI - scrollLines)
