@@ -103,6 +103,7 @@ Partial Public Class frmMain
 
 			SortAcctColumn(True)
 		End If
+		objForm.Dispose()
 	End Sub
 #Region "End of Sub Actions"
 	''' <summary>
@@ -115,6 +116,7 @@ Partial Public Class frmMain
 		Static blnReEntry As Boolean
 		If Not blnReEntry Then
 			blnReEntry = True
+			Try
 			Select Case strCommand.Trim
 				Case "Clear Selection", "Clear Selection [Ctrl+F1]"
 					cmdClear()
@@ -148,12 +150,14 @@ Partial Public Class frmMain
 				Case "About"
 					EntryPoint.ShowAbout()
 			End Select
-			blnReEntry = False
+			Finally
+				blnReEntry = False
+			End Try
 
-		ElseIf (TabcApp.SelectedTab.Name = "tabpBudgetAction" And _
+		ElseIf ((TabcApp.SelectedTab.Name = "tabpBudgetAction" And _
 			TabcBudgetAction.SelectedTab.Name = "tabpBudgetActionSearch") Or _
 			(TabcApp.SelectedTab.Name = "tabpQuick" And _
-			tabcBudgets.SelectedTab.Name = "tabpFilter") And _
+			tabcBudgets.SelectedTab.Name = "tabpFilter")) And _
 			tsMain.Items(1).ToolTipText = "Cancel Search [F3]" Then
 
 			tsMain.Items(1).ToolTipText = "Cancelled..."
