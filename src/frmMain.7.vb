@@ -27,6 +27,7 @@ Partial Public Class frmMain
         Dim mModelName As String = ""
         Dim rowidx As Integer
         Dim ImportWarningsOccurred As Boolean = False
+        Dim ImportErrorsOccurred As Boolean = False
 
         Select Case TabcApp.SelectedTab.Name
 
@@ -218,6 +219,7 @@ Partial Public Class frmMain
 
                                 Call qgQuick.EndEdit()
                             Catch ex As Exception
+                                ImportErrorsOccurred = True
 
                             End Try
 
@@ -236,6 +238,9 @@ Partial Public Class frmMain
 
                     If ImportWarningsOccurred Then
                         MsgBox("Some Amount or FTE values were not imported because they were out of range.", vbInformation, "Unable to import all fields")
+                    End If
+                    If ImportErrorsOccurred Then
+                        MsgBox("Some rows were not fully imported because an Amount or FTE value could not be read.", vbExclamation, "Unable to import all fields")
                     End If
                     MsgBox("The screen has been updated with data for the accounts that match", MsgBoxStyle.Information, "Screen updated with Import data")
                     ' Puts back the text captured before the grid cells were changed.
@@ -420,7 +425,7 @@ Partial Public Class frmMain
                     ' Example: rows (1000, 2.0), (500, 0), (300, 1.0) give 1300 / 3 = 433.3333.
                     ' The 500 on the zero-FTE row is left out. When no row has positive FTE the
                     ' box is left blank.
-                    If fteTotalnoZero > 0.0 Then
+                    If fteTotalnoZero > 0.0 AndAlso fteTotal > 0.0 Then
                         qtbImpUC.Text = String.Format("{0:C4}", (fteTotalnoZero / fteTotal))
                     Else
                         qtbImpUC.Text = ""

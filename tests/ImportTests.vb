@@ -39,6 +39,9 @@ Public Class ImportTests
             ' Unit cost: the amount on rows with FTE over the total FTE.
             Assert.Equal(String.Format("{0:C4}", 1300 / 3), p.Form.qtbImpUC.Text)
             Assert.True(p.Form.tsmChange.Enabled)
+            ' With FTE that cancels out there is no unit cost.
+            ImportFile(p, "Allowed", "10-110-100-0001,1000,1", "10-110-400-0001,500,-1")
+            Assert.Equal("", p.Form.qtbImpUC.Text)
         End Using
     End Sub
 
