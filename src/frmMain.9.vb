@@ -43,9 +43,10 @@ Partial Public Class frmMain
 
                     Case "tabpBudgetActionEntry"
                         ' The prompt asks only when the entry grid has rows. 'Yes' stays in entry
-                        ' mode so the user can save, and 'No' switches to inspect without
-                        ' rejecting any changes here.
+                        ' mode so the user can save, and 'No' rejects the pending changes and
+                        ' switches to inspect.
                         If qgBudgetAction.RowCount > 0 AndAlso MsgBox("Click 'Yes' to return and save changes or 'No' to abandon changes?", MsgBoxStyle.YesNo, "Save Changes?") = MsgBoxResult.Yes Then Exit Sub
+                        If qgBudgetAction.RowCount > 0 Then _BudgetActionDataOne.SearchOneDataAsDataset.RejectChanges()
                         _BudgetActionMode = Program_Modes.Inspect
                         Call SetMode_ToolBarandStatus()
                         qcbDistrict.Focus()
@@ -65,7 +66,7 @@ Partial Public Class frmMain
 
                         qgBenefitAcctclassToColumn.Editable = False
                         If _BenefitAcctclassToColumnData.SearchDataAsDataset.HasChanges Then
-                            If MsgBox("Click 'Yes' to return and save changes or 'No' to abandon changes?", MsgBoxStyle.YesNo, "Save Changes?") = MsgBoxResult.Yes Then Exit Sub
+                            If MsgBox("Click 'Yes' to return and save changes or 'No' to abandon changes?", MsgBoxStyle.YesNo, "Save Changes?") = MsgBoxResult.Yes Then qgBenefitAcctclassToColumn.Editable = True : Exit Sub
                             qgBenefitAcctclassToColumn.EndEdit()
                             ' RejectChanges drops every unsaved change in the dataset, not just
                             ' the current row.
@@ -257,7 +258,7 @@ Partial Public Class frmMain
 
                 qgModels.Editable = False
                 If _ModelMaintData.SearchDataAsDataset.HasChanges Then
-                    If MsgBox("Click 'Yes' to return and save changes or 'No' to abandon changes?", MsgBoxStyle.YesNo, "Save Changes?") = MsgBoxResult.Yes Then Exit Sub
+                    If MsgBox("Click 'Yes' to return and save changes or 'No' to abandon changes?", MsgBoxStyle.YesNo, "Save Changes?") = MsgBoxResult.Yes Then qgModels.Editable = True : Exit Sub
                     qgModels.EndEdit()
                     _ModelMaintData.SearchDataAsDataset.RejectChanges()
                     qgModels.Refresh()

@@ -146,6 +146,7 @@ Public Class BenefitTests
             p.Answers.Enqueue(DialogResult.Yes) ' return to save
             p.Click(p.Form.tsmInspect)
             Assert.Equal("Change", p.Form._SSManager.DataAccessModePanel.Text)
+            Assert.True(g.Editable)
             p.Answers.Enqueue(DialogResult.No) ' abandon
             p.Click(p.Form.tsmInspect)
             Assert.Equal("Inspect", p.Form._SSManager.DataAccessModePanel.Text)

@@ -85,6 +85,9 @@ Public Class BudgetActionTests
             Assert.Empty(p.Messages)
             AssertLines(p, 2, "200.50")
             Assert.Equal("More books", p.Form.qgBudgetAction.Rows(0).Cells("gBADesc").Value)
+            p.Answers.Enqueue(DialogResult.No) ' abandon
+            p.Click(p.Form.tsmInspect)
+            AssertLines(p, 0, "0.00")
         End Using
     End Sub
 

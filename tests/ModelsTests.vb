@@ -159,6 +159,7 @@ Public Class ModelsTests
             p.Answers.Enqueue(DialogResult.Yes)
             p.Click(f.tsmInspect)
             Assert.Equal("Change", f._SSManager.DataAccessModePanel.Text)
+            Assert.True(f.qgModels.Editable)
             p.Answers.Enqueue(DialogResult.No)
             p.Click(f.tsmInspect)
             Assert.Equal("Adopted budget", Cell(p, 0, "Desc"))
