@@ -169,14 +169,17 @@ Public Class InfoAccounts
     Private Sub HandleAccountTimeout(ByVal sender As Object)
         Try
             RemoveHandler _SocketCallBack.NotifyReceiveComplete, AddressOf Me.ProcessAccountSearch
+            RemoveHandler _SocketCallBack.NotifyReceiveComplete, AddressOf Me.AccountUpdateDone
         Catch ex As Exception
         End Try
         Try
             RemoveHandler _SocketCallBack.NotifyServerTimeout, AddressOf Me.HandleAccountTimeout
         Catch ex As Exception
         End Try
-        ' Clearing both flags releases the wait loops in SearchAccount and SearchGLAccount.
+        ' Clearing the flags releases the wait loops in SearchAccount, SearchGLAccount and the
+        ' two updates.
         _IsSearching = False
+        _IsUpdating = False
         _IsProcessing = False
         _mainForm.DisplayStatus("Server timed out")
     End Sub
@@ -220,6 +223,7 @@ Public Class InfoAccounts
     End Sub
     Protected Friend Sub AccountUpdateDone(ByVal sender As Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
         RemoveHandler _SocketCallBack.NotifyReceiveComplete, AddressOf Me.AccountUpdateDone
+        RemoveHandler _SocketCallBack.NotifyServerTimeout, AddressOf Me.HandleAccountTimeout
         ' _IsProcessing goes true before _IsUpdating goes false, in the order the update wait
         ' loops depend on.
         _IsProcessing = True
@@ -230,6 +234,7 @@ Public Class InfoAccounts
     End Sub
     Protected Friend Sub ProcessGLAccountSearch(ByVal sender As Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
         RemoveHandler _SocketCallBack.NotifyReceiveComplete, AddressOf Me.ProcessGLAccountSearch
+        RemoveHandler _SocketCallBack.NotifyServerTimeout, AddressOf Me.HandleAccountTimeout
         ' Status 03 leaves the error flag and message as they were, since SearchGLAccount does not
         ' reset them before sending.
         If MH.strStatus = "03" Then
@@ -272,6 +277,7 @@ Public Class InfoAccounts
     End Sub
     Protected Friend Sub ProcessAccountSearch(ByVal sender As Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
         RemoveHandler _SocketCallBack.NotifyReceiveComplete, AddressOf Me.ProcessAccountSearch
+        RemoveHandler _SocketCallBack.NotifyServerTimeout, AddressOf Me.HandleAccountTimeout
         ' Status 01 keeps the error flag set by SearchAccount, so a blank record is built. Status
         ' 03 is success without a message.
         If MH.strStatus = "01" Then

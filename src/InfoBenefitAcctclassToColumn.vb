@@ -73,6 +73,7 @@ Public Class InfoBenefitAcctclassToColumn
         ' the flag reset run.
         Try
             RemoveHandler EntryPoint._SocketCallBack.NotifyReceiveComplete, AddressOf ProcessBenefitAcctclassToColumnSearch
+            RemoveHandler EntryPoint._SocketCallBack.NotifyReceiveComplete, AddressOf BenefitAcctclassToColumnUpdateDone
         Catch e As Exception
         End Try
 
@@ -81,8 +82,9 @@ Public Class InfoBenefitAcctclassToColumn
         Catch e As Exception
         End Try
 
-        ' Clearing both flags ends the DoEvents wait loops in Search.
+        ' Clearing the flags ends the DoEvents wait loops in Search and UpdateData.
         _IsSearching = False
+        _IsUpdating = False
         _IsProcessing = False
 
         ' send back our response here
@@ -182,6 +184,7 @@ Public Class InfoBenefitAcctclassToColumn
     Protected Friend Sub BenefitAcctclassToColumnUpdateDone(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
         'removing handler
         RemoveHandler EntryPoint._SocketCallBack.NotifyReceiveComplete, AddressOf BenefitAcctclassToColumnUpdateDone
+        RemoveHandler EntryPoint._SocketCallBack.NotifyServerTimeout, AddressOf HandleTimeout
         _IsProcessing = True
         _IsUpdating = False
         EntryPoint._mainForm.DisplayStatus("")

@@ -156,6 +156,7 @@ Public Class InfoModels
         ' to repeat after the reply has already unhooked it.
         Try
             RemoveHandler EntryPoint._SocketCallBack.NotifyReceiveComplete, AddressOf ProcessModelSearch
+            RemoveHandler EntryPoint._SocketCallBack.NotifyReceiveComplete, AddressOf ModelUpdateDone
         Catch ex As Exception
 
         End Try
@@ -166,8 +167,9 @@ Public Class InfoModels
 
         End Try
 
-        ' Clearing both flags ends the wait loops in Search.
+        ' Clearing the flags ends the wait loops in Search and UpdateData.
         _IsSearching = False
+        _IsUpdating = False
         _IsProcessing = False
         EntryPoint._mainForm.DisplayStatus("Server timed out")
     End Sub
@@ -267,6 +269,7 @@ Public Class InfoModels
     Protected Friend Sub ModelUpdateDone(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
 
         RemoveHandler EntryPoint._SocketCallBack.NotifyReceiveComplete, AddressOf ModelUpdateDone
+        RemoveHandler EntryPoint._SocketCallBack.NotifyServerTimeout, AddressOf HandleTimeout
 
         ' The flag is raised and cleared around the status update so that the second wait loop in
         ' UpdateData ends.
@@ -281,6 +284,7 @@ Public Class InfoModels
 
         ' The handler unhooks itself so that only the first reply is processed.
         RemoveHandler EntryPoint._SocketCallBack.NotifyReceiveComplete, AddressOf ProcessModelSearch
+        RemoveHandler EntryPoint._SocketCallBack.NotifyServerTimeout, AddressOf HandleTimeout
 
         _IsProcessing = True
         _IsSearching = False
