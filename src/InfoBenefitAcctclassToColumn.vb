@@ -357,11 +357,11 @@ Public Class InfoBenefitAcctclassToColumn
         End Function
 
         Public Function CompareTo(ByVal other As BenefitAcctclassToColumnSearchParms) As Integer Implements System.IComparable(Of BenefitAcctclassToColumnSearchParms).CompareTo
-            If Me.District = other.District And Me.Year = other.Year Then
-                Return -1
-            Else
-                Return 0
+            Dim result As Integer = String.Compare(Me.District, other.District)
+            If result = 0 Then
+                result = String.Compare(Me.Year, other.Year)
             End If
+            Return result
         End Function
     End Structure 'BenefitAcctclassToColumnSearchParms
 

@@ -34,11 +34,14 @@ Public Class InfoModels
 
         'implement CompareTo, so that the search agrguemnts can be compared
         Public Function CompareTo(ByVal other As ModelSearchParms) As Integer Implements System.IComparable(Of ModelSearchParms).CompareTo
-            If (Me.District = other.District) And (Me.Year = other.Year) And (Me.ModelType = other.ModelType) Then
-                Return -1
-            Else
-                Return 0
+            Dim result As Integer = String.Compare(Me.District, other.District)
+            If result = 0 Then
+                result = String.Compare(Me.Year, other.Year)
             End If
+            If result = 0 Then
+                result = String.Compare(Me.ModelType, other.ModelType)
+            End If
+            Return result
 
         End Function
 

@@ -14,7 +14,7 @@ Partial Public Class frmMain
         parms.Year = Mid(qcbYear.Text, 3, 2)
         parms.ModelType = IIf(rbFilterActuals.Checked, "A", "B")
         parms.Sec_WhichModels = EntryPoint._SecuritySettings("BDE001").Substring(4, 1)
-        If Not force AndAlso _ModelMaintData.SearchDataAsDataset.Tables.Count > 0 AndAlso parms.CompareTo(old) <> 0 AndAlso parms.Sec_WhichModels = old.Sec_WhichModels Then Exit Sub
+        If Not force AndAlso _ModelMaintData.SearchDataAsDataset.Tables.Count > 0 AndAlso parms.CompareTo(old) = 0 AndAlso parms.Sec_WhichModels = old.Sec_WhichModels Then Exit Sub
         _ModelMaintData.SearchParms = parms
         _ModelMaintData.Search(_MySocketProxy)
 

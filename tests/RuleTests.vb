@@ -9,10 +9,10 @@ Public Class RuleTests
         Assert.Equal("1 20B ", a.ToString)
         Dim b = a
         b.Sec_WhichModels = "D"
-        ' Equal searches compare as -1, so a repeated search can be skipped.
-        Assert.Equal(-1, a.CompareTo(b))
-        b.ModelType = "A"
+        ' Equal searches compare as 0, so a repeated search can be skipped.
         Assert.Equal(0, a.CompareTo(b))
+        b.ModelType = "A"
+        Assert.True(a.CompareTo(b) > 0)
     End Sub
 
     <Fact>
