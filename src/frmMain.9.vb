@@ -85,7 +85,7 @@ Partial Public Class frmMain
 
                         qgBenefitAmountToRow.Editable = False
                         If _BenefitAmountToRowData.SearchDataAsDataset.HasChanges Then
-                            If MsgBox("Click 'Yes' to return and save changes or 'No' to abandon changes?", MsgBoxStyle.YesNo, "Save Changes?") = MsgBoxResult.Yes Then Exit Sub
+                            If MsgBox("Click 'Yes' to return and save changes or 'No' to abandon changes?", MsgBoxStyle.YesNo, "Save Changes?") = MsgBoxResult.Yes Then qgBenefitAmountToRow.Editable = True : Exit Sub
                             qgBenefitAmountToRow.EndEdit()
                             _BenefitAmountToRowData.SearchDataAsDataset.RejectChanges()
                             qgBenefitAmountToRow.Refresh()
@@ -103,7 +103,7 @@ Partial Public Class frmMain
 
                         qgBenefitObjectToRow.Editable = False
                         If _BenefitObjectToRowData.SearchDataAsDataset.HasChanges Then
-                            If MsgBox("Click 'Yes' to return and save changes or 'No' to abandon changes?", MsgBoxStyle.YesNo, "Save Changes?") = MsgBoxResult.Yes Then Exit Sub
+                            If MsgBox("Click 'Yes' to return and save changes or 'No' to abandon changes?", MsgBoxStyle.YesNo, "Save Changes?") = MsgBoxResult.Yes Then qgBenefitObjectToRow.Editable = True : Exit Sub
                             qgBenefitObjectToRow.EndEdit()
                             _BenefitObjectToRowData.SearchDataAsDataset.RejectChanges()
                             qgBenefitObjectToRow.Refresh()
