@@ -147,12 +147,12 @@ Partial Public Class frmMain
             SetMode_ToolBarandStatus()
             If _AcctData.RecordCount < 1 And _AcctData.Result_Account.AuditId.Trim.Length < 1 And _AcctData.Result_Account.Desc.Trim.Length < 1 Then
                 If AutoMaticUpdate.Checked Then cmdChange(True)
-            ElseIf LastAcct <> qcbModel.Text.Substring(0, 2) & _AcctData.Result_Account.Acctclass Then
+            ElseIf LastAcct <> Mid(qcbModel.Text, 1, 2) & _AcctData.Result_Account.Acctclass Then
                 If AutoMaticUpdate.Checked Then cmdChange(True)
             End If
             ' The key is the first two characters of the model plus the account class, e.g. model
             ' "01 Base" and class "1100" give "011100".
-            LastAcct = qcbModel.Text.Substring(0, 2) & _AcctData.Result_Account.Acctclass
+            LastAcct = Mid(qcbModel.Text, 1, 2) & _AcctData.Result_Account.Acctclass
         End If
     End Sub
 
