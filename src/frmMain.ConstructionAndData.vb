@@ -99,7 +99,6 @@ Partial Public Class frmMain
     Public Sub TerminateApplication(sender As Object, reason As String) Implements ITerminator.TerminateApplication
         Dim sAppMsg As String = String.Format("QSSNETBase is about to terminate this application. {0} The reported cause is:{1}{2}", vbCrLf, vbCrLf, reason)
         MessageBox.Show(sAppMsg, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Stop)
-        Dim beep = _IsForcedTermination
         ' The flag is set before Close so that any closing logic already sees a forced
         ' termination. Moving it after Close would let that logic treat the shutdown as an
         ' ordinary user close.

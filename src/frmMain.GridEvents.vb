@@ -109,9 +109,9 @@ Partial Public Class frmMain
                         ' amount, so column order matters. "Dollar" shows 2 decimals (12.5 ->
                         ' "12.50"); anything else shows 4 (12.5 -> "12.5000").
                         If qgBenefitAmountToRow.Rows(e.RowIndex).Cells(e.ColumnIndex - 2).Value.ToString = "Dollar" Then
-                            e.Value = String.Format("{0:####0.00}", CDbl(Val(e.Value)))
+                            e.Value = String.Format("{0:####0.00}", Val(e.Value))
                         Else
-                            e.Value = String.Format("{0:###0.0000}", CDbl(Val(e.Value)))
+                            e.Value = String.Format("{0:###0.0000}", Val(e.Value))
                         End If
                         e.FormattingApplied = True
                     Else
@@ -265,7 +265,7 @@ Partial Public Class frmMain
                 If e.Value.ToString.Trim = "" Then
                     e.Value = ""
                 ElseIf CDbl(e.Value) <> 0 Then
-                    e.Value = String.Format("{0:00}", CDbl(Val(e.Value)))
+                    e.Value = String.Format("{0:00}", Val(e.Value))
                     e.FormattingApplied = True
                 Else
                     e.Value = ""

@@ -263,7 +263,7 @@ Partial Public Class frmMain
                 If qgAcct.Rows(e.RowIndex).Cells(qgAcct.Columns.Item("gACAmountMode").Index).Value Is DBNull.Value Then
                     Dim x As Integer = 0
                     For n As Integer = 0 To qgAcct.Rows.Count - 1
-                        If CDbl(Val(qgAcct.Rows(n).Cells(qgAcct.Columns.Item("gACLine").Index).Value.ToString)) > x Then
+                        If Val(qgAcct.Rows(n).Cells(qgAcct.Columns.Item("gACLine").Index).Value.ToString) > x Then
                             x = CInt(Val(qgAcct.Rows(n).Cells(qgAcct.Columns.Item("gACLine").Index).Value.ToString))
                         End If
                     Next
@@ -310,12 +310,12 @@ Partial Public Class frmMain
                                     If CDbl(e.Value) <> 0 Then
                                         If e.ColumnIndex = qgAcct.Columns.Item("gACFTE").Index Or e.ColumnIndex = qgAcct.Columns.Item("gACFTENew").Index Then
                                             ' FTE gets four decimals, e.g. 1.5 shows as 1.5000.
-                                            e.Value = String.Format("{0:##0.0000}", CDbl(Val(e.Value)))
+                                            e.Value = String.Format("{0:##0.0000}", Val(e.Value))
                                             e.FormattingApplied = True
                                         Else
                                             ' Amounts get thousands separators and two decimals,
                                             ' e.g. 1234567.8 shows as 1,234,567.80.
-                                            e.Value = String.Format("{0:##,###,###,###,##0.00}", CDbl(Val(e.Value)))
+                                            e.Value = String.Format("{0:##,###,###,###,##0.00}", Val(e.Value))
                                             e.FormattingApplied = True
                                         End If
                                     Else
