@@ -483,13 +483,11 @@ Public Class InfoBenefitAmountToRow
             Return sb.ToString
         End Function
         Public Function CompareTo(ByVal other As BenefitAmountToRowSearchParms) As Integer Implements IComparable(Of BenefitAmountToRowSearchParms).CompareTo
-            If Me.District = other.District And Me.Year = other.Year Then
-                Return 0
-            ElseIf Me.District <> other.District Then
-                Return StrComp(Me.District, other.District)
-            Else
-                Return StrComp(Me.Year, other.Year)
+            Dim result As Integer = StrComp(Me.District, other.District)
+            If result = 0 Then
+                result = StrComp(Me.Year, other.Year)
             End If
+            Return result
 
         End Function
     End Structure

@@ -369,9 +369,9 @@ Public Class InfoBenefitObjectToRow
         End Function
 
         Public Function CompareTo(ByVal other As BenefitObjectToRowSearchParms) As Integer Implements System.IComparable(Of BenefitObjectToRowSearchParms).CompareTo
-            Dim result As Integer = String.Compare(Me.District, other.District)
+            Dim result As Integer = StrComp(Me.District, other.District)
             If result = 0 Then
-                result = String.Compare(Me.Year, other.Year)
+                result = StrComp(Me.Year, other.Year)
             End If
             Return result
         End Function

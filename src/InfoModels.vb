@@ -34,12 +34,12 @@ Public Class InfoModels
 
         'implement CompareTo, so that the search agrguemnts can be compared
         Public Function CompareTo(ByVal other As ModelSearchParms) As Integer Implements System.IComparable(Of ModelSearchParms).CompareTo
-            Dim result As Integer = String.Compare(Me.District, other.District)
+            Dim result As Integer = StrComp(Me.District, other.District)
             If result = 0 Then
-                result = String.Compare(Me.Year, other.Year)
+                result = StrComp(Me.Year, other.Year)
             End If
             If result = 0 Then
-                result = String.Compare(Me.ModelType, other.ModelType)
+                result = StrComp(Me.ModelType, other.ModelType)
             End If
             Return result
 
