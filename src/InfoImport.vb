@@ -366,6 +366,8 @@ Public Class InfoImport
                         Application.DoEvents()
                     Loop
                     bFirstTime = True
+                    ' A timeout has removed the handlers, so no later batch is sent.
+                    If _Import_Status = eImport_Status.Import_Timeout_Error Then Exit For
                     ' Reset so the wait for the next batch blocks again; the handlers set a
                     ' finished status after every batch.
                     _Import_Status = eImport_Status.In_Process
@@ -419,7 +421,7 @@ Public Class InfoImport
         ' No cached reply records means the server returned no messages. The grid must still be
         ' made visible again before exiting, since it was hidden above.
         If strRecords(0) Is Nothing Then
-            _Import_Status = eImport_Status.Import_Data_Checked
+            If _Import_Status <> eImport_Status.Import_Timeout_Error Then _Import_Status = eImport_Status.Import_Data_Checked
             _ImportGrid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
             _ImportGrid.Visible = True
             Exit Sub
@@ -494,7 +496,9 @@ Public Class InfoImport
         End If
 
 
-        If bolErrors Then
+        If _Import_Status = eImport_Status.Import_Timeout_Error Then
+            ' A timed-out check keeps its status, so it is not taken as checked.
+        ElseIf bolErrors Then
             _Import_Status = eImport_Status.Import_Data_Errors
         Else
             _Import_Status = eImport_Status.Import_Data_Checked
@@ -670,6 +674,7 @@ Public Class InfoImport
                         Application.DoEvents()
                     Loop
                     bFirstTime = True
+                    If _Import_Status = eImport_Status.Update_Timeout_Error Then Exit For
                     _Import_Status = eImport_Status.In_Process
                 End If
 

@@ -133,6 +133,34 @@ Public Class ImportTests
     End Sub
 
     <Fact>
+    Public Sub ACheckThatTimesOutSendsNoFurtherBatchAndIsNotTakenAsChecked()
+        Using p As New ProgramHarness()
+            ImportFile(p, "Allowed", Enumerable.Repeat("10-110-100-0001,1,0", 1001).ToArray)
+            ' The framework reports a server timeout while the first batch of 1000 is checked. The server
+            ' sends two statuses a batch.
+            Dim statuses As Integer = 0
+            Dim import = CType(GetType(frmMain).GetField("_ImportData", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(p.Form), InfoImport)
+            Dim timeout As MySocketCallBack.NotifyReceiveStatusEventHandler =
+                Sub()
+                    statuses += 1
+                    If statuses = 1 Then EntryPoint._SocketCallBack.ReceiveServerTimeout()
+                    ' Nothing would end the wait of a batch sent after the timeout; the program's own handler does, so the test can fail.
+                    If statuses = 3 Then AddHandler EntryPoint._SocketCallBack.NotifyReceiveComplete, AddressOf import.ImportCheckDone
+                End Sub
+            AddHandler EntryPoint._SocketCallBack.NotifyReceiveStatus, timeout
+            Try
+                CheckData(p)
+            Finally
+                RemoveHandler EntryPoint._SocketCallBack.NotifyReceiveStatus, timeout
+            End Try
+            Assert.Equal(2, statuses)
+            Assert.Empty(p.Messages)
+            Assert.Equal("Check", p.Form._SSManager.DataAccessModePanel.Text)
+            Assert.False(p.Form.tsmSave.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ASecondImportWithFewerRowsReplacesTheFirst()
         Using p As New ProgramHarness()
             ImportFile(p, "Allowed", "10-110-100-0001,100", "10-110-100-0002,200", "10-110-200-0001,300", "10-110-200-0002,400", "10-110-400-0001,500", "10-110-400-0002,600")
