@@ -170,6 +170,7 @@ Public Class InfoAccounts
         Try
             RemoveHandler _SocketCallBack.NotifyReceiveComplete, AddressOf Me.ProcessAccountSearch
             RemoveHandler _SocketCallBack.NotifyReceiveComplete, AddressOf Me.AccountUpdateDone
+            RemoveHandler _SocketCallBack.NotifyReceiveComplete, AddressOf Me.ProcessGLAccountSearch
         Catch ex As Exception
         End Try
         Try
@@ -254,7 +255,7 @@ Public Class InfoAccounts
             If _Server_Error.Contains("Account is not on file") Then
                 _Server_Error = "Acctclass warning: " & _Server_Error.Substring(_Server_Error.IndexOf("Account is not on file") + "Account is not on file".Length).TrimStart()
             End If
-            _Server_Error = "GL Acctclass warning: " & _Server_Error.Substring(0, 1).ToUpper() & _Server_Error.Substring(1)
+            _Server_Error = "GL Acctclass warning: " & Left(_Server_Error, 1).ToUpper() & Mid(_Server_Error, 2)
             _Have_Account_Error = False
         End If
         ' _IsProcessing goes true before _IsSearching goes false, so the caller's second wait loop
@@ -723,7 +724,7 @@ Public Class InfoAccounts
                             data(recCount).Desc2 = dr("gACDesc2").ToString
                             ' Only today's date is kept. The audit time is sent as 0, and the
                             ' combined date-and-time column is cleared.
-                            data(recCount).AuditDate = CDate(String.Format("{0:MM/dd/yyyy}", Now))
+                            data(recCount).AuditDate = Today
                             data(recCount).AuditTime = 0
                             Try
                                 dr("gACAuditDateandTime") = DBNull.Value
@@ -758,7 +759,7 @@ Public Class InfoAccounts
                         End Try
                         data(recCount).Desc = dr("gACDesc").ToString
                         data(recCount).Desc2 = dr("gACDesc2").ToString
-                        data(recCount).AuditDate = CDate(IIf(dr("gACAuditDate").ToString.Length > 0, dr("gACAuditDate"), CDate(String.Format("{0:MM/dd/yyyy}", Now))))
+                        data(recCount).AuditDate = CDate(IIf(dr("gACAuditDate").ToString.Length > 0, dr("gACAuditDate"), Today))
                         data(recCount).AuditTime = CInt(IIf(dr("gACAuditTime").ToString.Length > 0, dr("gACAuditTime"), 0))
                         data(recCount).Status2 = " "
                         data(recCount).OdoNumber = CInt(IIf(dr("gACOdometer").ToString.Length > 0, dr("gACOdometer"), 0))

@@ -520,10 +520,10 @@ Public Class InfoBudgetAction
                 ' values become the header sent by UpdateData.
                 _BudgetActionDescription = lsRecords(J).ToString.Substring(0, 30)
                 _BudgetActionDate = Now
-                ' The 8 characters at offset 30 are read as yyyyMMdd and rearranged to MM/dd/yyyy.
+                ' The 8 characters at offset 30 are read as yyyyMMdd and rearranged to yyyy/MM/dd.
                 ' If they are not a valid date, the current date set above is kept.
-                If IsDate(lsRecords(J).ToString.Substring(34, 2) & "/" & lsRecords(J).ToString.Substring(36, 2) & "/" & lsRecords(J).ToString.Substring(30, 4)) Then
-                    _BudgetActionDate = CDate(lsRecords(J).ToString.Substring(34, 2) & "/" & lsRecords(J).ToString.Substring(36, 2) & "/" & lsRecords(J).ToString.Substring(30, 4))
+                If IsDate(lsRecords(J).ToString.Substring(30, 4) & "/" & lsRecords(J).ToString.Substring(34, 2) & "/" & lsRecords(J).ToString.Substring(36, 2)) Then
+                    _BudgetActionDate = CDate(lsRecords(J).ToString.Substring(30, 4) & "/" & lsRecords(J).ToString.Substring(34, 2) & "/" & lsRecords(J).ToString.Substring(36, 2))
                 End If
                 _SearchOneData(J).BA = _SearchOneData(J).BA.FromString(lsRecords(J).ToString.Substring(38), EntryPoint._MySocketProxy.ServerDataType)
             Next

@@ -241,7 +241,7 @@ Public Class InfoModels
 
                     ' Edited headers are stamped with today's date at time 0, and the grid's
                     ' timestamp is cleared until the next search reloads it.
-                    _SearchData(ilrecord).model.AuditDate(0) = CDate(String.Format("{0:MM/dd/yyyy}", Now))
+                    _SearchData(ilrecord).model.AuditDate(0) = Today
                     _SearchData(ilrecord).model.AuditTime(0) = 0
                     irow.Item("AuditDateandTime") = DBNull.Value
                     _SearchData(ilrecord).model.SourceId(0) = "GUIBDE"

@@ -3,8 +3,8 @@ Imports DALRANO
 ''' <summary>The Account Maintenance tab: search, add, change and delete lines, unit cost, save, delete across models.</summary>
 Public Class AccountTests
 
-    Private Shared Function Open(ByVal acct As String, Optional ByVal prepare As Action(Of String) = Nothing) As ProgramHarness
-        Dim p As New ProgramHarness("BUDGET", prepare)
+    Private Shared Function Open(ByVal acct As String, Optional ByVal prepare As Action(Of String) = Nothing, Optional ByVal culture As String = Nothing) As ProgramHarness
+        Dim p As New ProgramHarness("BUDGET", prepare, culture)
         p.Form.TabcApp.SelectedTab = p.Form.tabpAcct
         p.Pump()
         p.Form.qacAccount.Text = acct
@@ -154,7 +154,8 @@ Public Class AccountTests
 
     <Fact>
     Public Sub SaveWritesTheLinesAndTheAccountIsShownAgain()
-        Using p = Open("10-110-100-0002")
+        ' Also where dates read day first.
+        Using p = Open("10-110-100-0002", culture:="en-GB")
             Dim f = p.Form
             p.Click(f.tsmChange)
             Type(p, 0, "gACAmount", "100")

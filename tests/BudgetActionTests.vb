@@ -54,7 +54,8 @@ Public Class BudgetActionTests
 
     <Fact>
     Public Sub OpeningAResultShowsTheActionOnTheEntryTab()
-        Using p As New ProgramHarness
+        ' Also where dates read day first.
+        Using p As New ProgramHarness(culture:="en-GB")
             Dim g = Search(p)
             ProgramHarness.DoubleClickCell(g, 2, "gBASearchDesc")
             Assert.Equal("tabpBudgetActionEntry", p.Form.TabcBudgetAction.SelectedTab.Name)

@@ -4,8 +4,8 @@ Imports DALRANO
 Public Class ModelsTests
 
     ''' <summary>Shows the Models tab and chooses the year, which lists that year's models.</summary>
-    Private Shared Function Open(Optional ByVal prepare As Action(Of String) = Nothing, Optional ByVal year As String = "2025") As ProgramHarness
-        Dim p As New ProgramHarness(, prepare)
+    Private Shared Function Open(Optional ByVal prepare As Action(Of String) = Nothing, Optional ByVal year As String = "2025", Optional ByVal culture As String = Nothing) As ProgramHarness
+        Dim p As New ProgramHarness(, prepare, culture)
         p.Form.TabcApp.SelectedTab = p.Form.tabpModel
         p.Form.qcbYear.SelectedIndex = p.Form.qcbYear.Items.IndexOf(year)
         p.Pump()
@@ -133,7 +133,8 @@ Public Class ModelsTests
 
     <Fact>
     Public Sub SaveStoresTheChangedModelAndShowsItWithANewAuditStamp()
-        Using p = Open()
+        ' Also where dates read day first.
+        Using p = Open(culture:="en-GB")
             Dim f = p.Form
             p.Click(f.tsmChange)
             TypeDesc(p, 5, "Board draft")

@@ -14,6 +14,7 @@ Public NotInheritable Class ProgramHarness
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Answers As New Queue(Of DialogResult)
     Private ReadOnly _timer As New System.Windows.Forms.Timer With {.Interval = 50}
+    Private ReadOnly _culture As Globalization.CultureInfo = Thread.CurrentThread.CurrentCulture
 
     Public ReadOnly Property Form As frmMain
         Get
@@ -21,7 +22,9 @@ Public NotInheritable Class ProgramHarness
         End Get
     End Property
 
-    Public Sub New(Optional ByVal user As String = "BUDGET", Optional ByVal prepare As Action(Of String) = Nothing)
+    ''' <param name="culture">The machine's culture for this run, e.g. "en-GB", whose dates read day first.</param>
+    Public Sub New(Optional ByVal user As String = "BUDGET", Optional ByVal prepare As Action(Of String) = Nothing, Optional ByVal culture As String = Nothing)
+        If culture IsNot Nothing Then Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(culture)
         DataFolder = Path.Combine(Path.GetTempPath, "dalrano-test-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(DataFolder)
         For Each f In Directory.GetFiles(Path.Combine(Path.GetDirectoryName(GetType(ProgramHarness).Assembly.Location), "seed"))
@@ -115,6 +118,7 @@ Public NotInheritable Class ProgramHarness
     Public Sub Dispose() Implements IDisposable.Dispose
         _timer.Stop()
         Form.Hide()
+        Thread.CurrentThread.CurrentCulture = _culture
         Try
             Directory.Delete(DataFolder, True)
         Catch ex As IOException
